@@ -1,0 +1,538 @@
+Imports System.Data.OleDb
+Imports System.Text
+Partial Public Class Browser
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Writes one HTML page for every verse from minVerseID to maxVerseID, in VerseID order, and
+    ''' shows it in WebBrowser1. Each verse gets a pinyin row (a tone image over the toneless
+    ''' syllable) above a row of Chinese characters. Rows wrap every intLen characters, and verses
+    ''' are numbered from 1 in the order they are read.
+    ''' </summary>
+    Private Sub showHtm( _
+                    ByVal minVerseID As String, _
+                    ByVal maxVerseID As String _
+                        )
+        Dim strCommand As String
+        Dim iUnique As UInt32
+        Dim oleCommand As New OleDbCommand
+        Dim intj As Integer
+        Dim intr As Integer
+        Dim n As Integer
+        Dim p As Integer
+        Dim punc As String
+        Dim cn As OleDbConnection
+        Dim intLen As Integer
+        Dim cmd As OleDbCommand
+        Dim dr As OleDbDataReader
+        Dim sStrings() As Integer
+        Dim allHtmlPath As String
+        Dim icount As Integer
+        Dim pyClose As String
+        Dim tableHtml1 As String
+        Dim headHtml2 As String
+        Dim headHtml4 As String
+        Dim headHtml1 As String
+        Dim headHtml5 As String
+        Dim inti As Integer
+        Dim i2 As Integer
+        Dim jcount As Integer
+        Dim intNrcd As Integer
+        Dim prmMin As OleDbParameter
+        Dim prmMax As OleDbParameter
+        Dim prmVerse As New OleDbParameter
+        prmMin = New OleDbParameter
+        prmMax = New OleDbParameter
+        Dim nQuotationStart As Integer
+        Dim nQuotationEnd As Integer
+        Dim iPuctuations() As Integer
+        Dim puncMarks() As Integer
+        Dim strPuctuations() As String
+        Dim punctuations() As String
+        Dim Total As Integer
+        Dim intCNLen As Integer
+        Dim strJP As String
+        Dim strCN As String
+        Dim strEN As String
+        Dim bodyClose As String
+        Dim mostClose As String
+        Dim mostHeader As String
+        Dim tableHtml3 As String
+        Dim tableHtml4 As String
+        Dim tableHtml6 As String
+        Dim tableHtml5 As String
+        Dim strPY As String
+        Dim strTotal As String
+        Dim punctuation() As String
+        Dim tableHtml8 As String
+        Dim tableHtml7 As String
+        Dim mostHeader2 As String
+        Dim tableHtml2 As String
+        Dim fc3 As Encoding = Encoding.Unicode
+        ' From here on, any runtime error skips to the next statement instead of ending the
+        ' method, so a verse that throws still produces output and the file still gets closed.
+        On Error Resume Next
+        Dim spacestr As String = " "
+        Dim headHtml3 As String
+        Dim intq As Integer = 0
+        Dim curaVerseID As String = 0
+        Dim bytesHtml1 As Byte()
+        Dim bytesHtml2 As Byte()
+        Dim bytesHtml3 As Byte()
+        Dim bytesHtml4 As Byte()
+        Dim bytesHtml5 As Byte()
+        Dim strSQL As String
+
+        ' The flag only picks the Chinese column (Verse or VerseS). Both queries keep Chinese text
+        ' at ordinal 1 and pinyin at ordinal 2, which GetString(1) and GetString(2) rely on.
+        If DBTier.cfontSimpFlag = 0 Then
+            strSQL = "SELECT VerseID, Verse, VersePY FROM CUVPY WHERE VerseID>= ? AND VerseID <= ? ORDER BY VerseID"
+        Else
+            strSQL = "SELECT VerseID, VerseS, VersePY FROM CUVPY WHERE VerseID>= ? AND VerseID <= ? ORDER BY VerseID"
+        End If
+        cmd = New OleDbCommand(strSQL)
+        prmMin.Value = Val(minVerseID)
+        prmMax.Value = Val(maxVerseID)
+        ' OLE DB binds "?" placeholders by position, so prmMin must be added before prmMax.
+        cmd.Parameters.Add(prmMin)
+        cmd.Parameters.Add(prmMax)
+        cn = New OleDbConnection(DBTier.connectionString)
+
+        headHtml1 = "<html>"
+        headHtml2 = "<head>"
+        headHtml3 = "<meta http-equiv=Content-Type content=text/html; charset=UTF-8>"
+        tableHtml1 = "<table border='0' cellspacing='3' cellpadding='0'><tr align=center class='py'>"
+        tableHtml2 = "<td width='30'>&nbsp;</td>"
+        tableHtml3 = "<td><font size=2 face=""Tahoma""><img src='"
+        tableHtml4 = ".gif'><br>"
+        tableHtml5 = "</font></td>"
+        tableHtml6 = "<td><font size=2><br>"
+        tableHtml7 = "</tr>"
+        tableHtml8 = "<tr align=""center"" class='wd'>"
+        mostHeader2 = "<font size=3 face=""MingLiU"">"
+        pyClose = "</font>"
+        bodyClose = "</table>"
+        mostHeader = "<td>"
+        mostClose = "</td>"
+        headHtml4 = "</head>"
+        headHtml5 = "</html>"
+        ' Characters per row. The first row of a long verse holds intLen - 1 items and every later
+        ' row holds intLen.
+        intLen = 30
+
+        ' The file uses a fixed name, so each call overwrites the page from the previous call.
+        allHtmlPath = tempPathString & "melsarex.net"
+
+        ' Frees file number 1 in case an earlier call left it open, so FileOpen does not fail on a
+        ' number already in use.
+        FileClose(1)
+        FileOpen(1, allHtmlPath, OpenMode.Output)
+        cn.Open()
+        cmd.Connection = cn
+        dr = cmd.ExecuteReader(CommandBehavior.SingleResult)
+        PrintLine(1, headHtml1)
+        PrintLine(1, headHtml2)
+        PrintLine(1, headHtml3)
+        While dr.Read
+            n = 0
+            Total = 0
+            strEN = dr.GetString((2))
+            ' Splits the pinyin into 1-based tokens at each space. Index 0 is a sentinel position
+            ' of 0, so the first token also starts at previous space + 1. For "shen2 chuang4 ",
+            ' spaces fall at 6 and 14, giving Mid(1,5) = "shen2" and Mid(7,7) = "chuang4". Text
+            ' after the last space never becomes a token.
+            ReDim Preserve iPuctuations(0)
+            iPuctuations(0) = 0
+            ReDim Preserve strPuctuations(0)
+            strPuctuations(0) = ""
+            n = n + 1
+            ReDim Preserve iPuctuations(n)
+            iPuctuations(n) = InStr(1, strEN, spacestr, vbTextCompare)
+            If iPuctuations(n) > 0 Then
+                ReDim Preserve strPuctuations(n)
+                strPuctuations(n) = Mid(strEN, iPuctuations(n - 1) + 1, iPuctuations(n) - iPuctuations(n - 1) - 1)
+            End If
+            While iPuctuations(n) > 0
+                n = n + 1
+                ReDim Preserve iPuctuations(n)
+                iPuctuations(n) = InStr(iPuctuations(n - 1) + 1, strEN, spacestr, vbTextCompare)
+                If iPuctuations(n) > 0 Then
+                    ReDim Preserve strPuctuations(n)
+                    strPuctuations(n) = Mid(strEN, iPuctuations(n - 1) + 1, iPuctuations(n) - iPuctuations(n - 1) - 1)
+                    If strPuctuations(n) <> "" Then
+                        Total = Total + 1
+                    End If
+                End If
+            End While
+            strCN = dr.GetString((1))
+            ReDim Preserve puncMarks(0)
+            puncMarks(0) = 0
+            ReDim Preserve punctuations(0)
+            punctuations(0) = ""
+            ' Characters are stored 1-based so that character i lines up with pinyin token i.
+            intCNLen = Len(strCN)
+            For inti = 1 To intCNLen
+                ReDim Preserve punctuations(inti)
+                punctuations(inti) = strCN.Chars(inti - 1)
+            Next
+            punc = "、"
+            ' When a "、" has no "," or "." token at its position, a "," is inserted there and the
+            ' later tokens shift right by one, which keeps the tokens aligned with the characters.
+            For inti = 1 To intCNLen
+                If punctuations(inti) = punc Then
+                    If strPuctuations(inti) = "," Then
+
+                    ElseIf strPuctuations(inti) = "." Then
+                        Continue For
+                    Else
+                        n = n + 1
+                        ReDim Preserve strPuctuations(n)
+                        Total = n
+                        For intj = n To inti + 1 Step -1
+                            strPuctuations(intj) = strPuctuations(intj - 1)
+                        Next
+                        n = n - 1
+                        strPuctuations(inti) = ","
+                    End If
+                End If
+            Next
+            ' Drops up to three trailing tokens that are empty or a bare line feed (Chr(10)) from
+            ' the count.
+            Total = UBound(strPuctuations)
+            For intj = Total To Total - 2 Step -1
+                If strPuctuations(Total) = "" Or strPuctuations(Total) = Chr(10) Then
+                    Total = Total - 1
+                End If
+            Next
+            ' At the first bracket or punctuation mark whose aligned token lacks the matching
+            ' ASCII mark, the number this verse is about to receive (curaVerseID + 1) goes into
+            ' sStrings and checking stops for this verse. intr is never reset, so sStrings
+            ' collects entries across all verses.
+            For p = 1 To intCNLen
+                If punctuations(p) = "〔" Then
+                    strJP = "("
+                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    If nQuotationStart = 0 Then
+                        intNrcd = Len(strPuctuations(p))
+                        intr = intr + 1
+                        ReDim Preserve sStrings(intr)
+                        sStrings(intr) = curaVerseID + 1
+                        Exit For
+                    End If
+                ElseIf punctuations(p) = "〕" Then
+                    strJP = ")"
+                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    If nQuotationEnd = 0 Then
+                        intNrcd = Len(strPuctuations(p))
+                        intr = intr + 1
+                        ReDim Preserve sStrings(intr)
+                        sStrings(intr) = curaVerseID + 1
+                        Exit For
+                    End If
+                ElseIf punctuations(p) = "、" Then
+                    strJP = ","
+                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    strJP = "."
+                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    If nQuotationStart = 0 And nQuotationEnd = 0 Then
+                        intNrcd = Len(strPuctuations(p))
+                        intr = intr + 1
+                        ReDim Preserve sStrings(intr)
+                        sStrings(intr) = curaVerseID + 1
+                        Exit For
+                    End If
+                ElseIf punctuations(p) = "。" Then
+                    strJP = ","
+                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    strJP = "."
+                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    If nQuotationStart = 0 And nQuotationEnd = 0 Then
+                        intNrcd = Len(strPuctuations(p))
+                        intr = intr + 1
+                        ReDim Preserve sStrings(intr)
+                        sStrings(intr) = curaVerseID + 1
+                        Exit For
+                    End If
+                ElseIf punctuations(p) = "‧" Then
+                    strJP = ","
+                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    strJP = "."
+                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                    If nQuotationStart = 0 And nQuotationEnd = 0 Then
+                        intNrcd = Len(strPuctuations(p))
+                        intr = intr + 1
+                        ReDim Preserve sStrings(intr)
+                        sStrings(intr) = curaVerseID + 1
+                        Exit For
+                    End If
+                End If
+            Next
+            strTotal = ""
+            ' Adds tokens until the running Tahoma 9 width passes 744 pixels, and leaves i2 at the
+            ' last token that fits.
+            For i2 = 1 To Total
+                strTotal = strTotal & strPuctuations(i2) & " "
+                Dim grfx As Graphics = Me.CreateGraphics()
+                Dim fTotalSize As SizeF = New SizeF()
+                Dim fontTest As Font
+                fontTest = New Font("Tahoma", 9)
+                fTotalSize = grfx.MeasureString(strTotal, fontTest)
+                'Check to see if it meets the condition
+                If fTotalSize.Width > (744) Then
+                    fTotalSize.Width = fTotalSize.Width
+                    i2 = i2 - 1
+                    Exit For
+                End If
+                grfx.Dispose()
+            Next
+            PrintLine(1, tableHtml1)
+            ' This blank 30-wide cell sits above the verse-number cell of the character row, so
+            ' the pinyin cells line up over their characters.
+            PrintLine(1, tableHtml2)
+            Dim ivi As Integer
+            ' Number of full intLen rows. For example, 75 characters / 30 gives 2.
+            ivi = Int(intCNLen / intLen)
+
+            If intCNLen < intLen Then
+                For inti = 1 To intCNLen
+                    ' A token whose first character code is 97 ("a") or higher is treated as a
+                    ' syllable. Tokens such as "," or "." get an empty cell instead.
+                    strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
+                    If strCommand >= 97 Or strCommand >= 122 Then
+                        ReDim Preserve punctuation(inti)
+                        ' The last character of a syllable is its tone digit, which picks
+                        ' "<digit>.gif". Without a digit, "5.gif" is used. The image path is
+                        ' relative, so the GIFs must sit in the same folder as the page.
+                        punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
+                        If IsNumeric(punctuation(inti)) Then
+                            strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                            PrintLine(1, strPY)
+                        Else
+                            strPY = tableHtml3 & "5" & tableHtml4
+                            PrintLine(1, strPY)
+                        End If
+                        If IsNumeric(punctuation(inti)) Then
+                            ' Removes the tone digit from the visible text. For example, "shen2"
+                            ' shows as 2.gif over "shen".
+                            strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
+                            strPY = strPuctuations(inti) & tableHtml5
+                            PrintLine(1, strPY)
+                        Else
+                            strPY = strPuctuations(inti) & tableHtml5
+                            PrintLine(1, strPY)
+                        End If
+                    Else
+                        strPY = tableHtml6 & tableHtml5
+                        PrintLine(1, strPY)
+                    End If
+                Next
+                strPY = tableHtml7
+                PrintLine(1, strPY)
+                strPY = tableHtml8
+                PrintLine(1, strPY)
+                ' The verse number is a running count from 1, not the VerseID from the database.
+                curaVerseID = curaVerseID + 1
+                strPY = mostHeader & curaVerseID & mostClose
+                PrintLine(1, strPY)
+                ' Encoding.Unicode is UTF-16 little-endian, so each character takes two bytes, low
+                ' byte first, and high * 256 + low gives the code unit. For example, 神 gives bytes
+                ' 5E 79, so 0x79 * 256 + 0x5E = 31070, written as "&#31070;". Writing numeric
+                ' references keeps the characters independent of the file's byte encoding.
+                bytesHtml1 = fc3.GetBytes(strCN)
+
+                For inti = 0 To (intCNLen * 2 - 1) Step 2
+                    iUnique = ((bytesHtml1(inti + 1) * 256) + bytesHtml1(inti))
+                    strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                    PrintLine(1, strPY)
+                Next
+            Else
+                ' The first row covers tokens 1 to 29 and byte offsets 0 to 57, which are the same
+                ' characters 1 to 29.
+                For inti = 1 To intLen - 1
+                    strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
+                    If strCommand >= 97 Or strCommand >= 122 Then
+                        ReDim Preserve punctuation(inti)
+                        punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
+                        If IsNumeric(punctuation(inti)) Then
+                            strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                            PrintLine(1, strPY)
+                        Else
+                            strPY = tableHtml3 & "5" & tableHtml4
+                            PrintLine(1, strPY)
+                        End If
+                        If IsNumeric(punctuation(inti)) Then
+                            strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
+                            strPY = strPuctuations(inti) & tableHtml5
+                            PrintLine(1, strPY)
+                        Else
+                            strPY = strPuctuations(inti) & tableHtml5
+                            PrintLine(1, strPY)
+                        End If
+                    Else
+                        strPY = tableHtml6 & tableHtml5
+                        PrintLine(1, strPY)
+                    End If
+                Next
+                strPY = tableHtml7
+                PrintLine(1, strPY)
+                strPY = tableHtml8
+                PrintLine(1, strPY)
+                curaVerseID = curaVerseID + 1
+                strPY = mostHeader & curaVerseID & mostClose
+                PrintLine(1, strPY)
+                bytesHtml2 = fc3.GetBytes(strCN)
+                For inti = 0 To ((intLen - 1) * 2 - 1) Step 2
+                    iUnique = ((bytesHtml2(inti + 1) * 256) + bytesHtml2(inti))
+                    strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                    PrintLine(1, strPY)
+                Next
+                PrintLine(1, tableHtml7)
+                PrintLine(1, bodyClose)
+                PrintLine(1, tableHtml1)
+                strPY = mostHeader & mostClose
+                PrintLine(1, strPY)
+                If ivi > 1 Then
+                    For intj = 1 To (ivi - 1)
+                        PrintLine(1, tableHtml1)
+                        PrintLine(1, tableHtml2)
+                        ' Row intj covers tokens intLen*intj to intLen*(intj+1) - 1. For intj = 1
+                        ' that is tokens 30 to 59 and byte offsets 58 to 116, which are characters
+                        ' 30 to 59.
+                        For inti = intLen * intj To (intLen * (intj + 1) - 1)
+                            strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
+                            If strCommand >= 97 Or strCommand >= 122 Then
+                                ReDim Preserve punctuation(inti)
+                                punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
+                                If IsNumeric(punctuation(inti)) Then
+                                    strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                                    PrintLine(1, strPY)
+                                Else
+                                    strPY = tableHtml3 & "5" & tableHtml4
+                                    PrintLine(1, strPY)
+                                End If
+                                If IsNumeric(punctuation(inti)) Then
+                                    strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
+                                    strPY = strPuctuations(inti) & tableHtml5
+                                    PrintLine(1, strPY)
+                                Else
+                                    strPY = strPuctuations(inti) & tableHtml5
+                                    PrintLine(1, strPY)
+                                End If
+                            Else
+                                strPY = tableHtml6 & tableHtml5
+                                PrintLine(1, strPY)
+                            End If
+                        Next
+                        strPY = tableHtml7
+                        PrintLine(1, strPY)
+                        strPY = tableHtml8
+                        PrintLine(1, strPY)
+                        PrintLine(1, tableHtml2)
+                        bytesHtml4 = fc3.GetBytes(strCN)
+                        icount = (intLen * intj - 1) * 2
+                        jcount = ((intLen * intj - 1) * 2) + ((intLen * 2) - 1)
+                        For inti = (intLen * intj - 1) * 2 To ((intLen * intj - 1) * 2) + ((intLen * 2) - 1) Step 2
+                            iUnique = ((bytesHtml4(inti + 1) * 256) + bytesHtml4(inti))
+                            strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                            PrintLine(1, strPY)
+                        Next
+                        PrintLine(1, tableHtml7)
+                        PrintLine(1, bodyClose)
+                    Next
+                    PrintLine(1, tableHtml1)
+                    strPY = mostHeader & mostClose
+                    PrintLine(1, strPY)
+                    ' The last, partial row runs from token intLen*ivi to the end. Its byte
+                    ' offsets start at (intLen*ivi - 1) * 2, which is the same character.
+                    For inti = (intLen * ivi) To intCNLen
+                        strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
+                        If strCommand >= 97 Or strCommand >= 122 Then
+                            ReDim Preserve punctuation(inti)
+                            punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
+                            If IsNumeric(punctuation(inti)) Then
+                                strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                                PrintLine(1, strPY)
+                            Else
+                                strPY = tableHtml3 & "5" & tableHtml4
+                                PrintLine(1, strPY)
+                            End If
+                            If IsNumeric(punctuation(inti)) Then
+                                strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
+                                strPY = strPuctuations(inti) & tableHtml5
+                                PrintLine(1, strPY)
+                            Else
+                                strPY = strPuctuations(inti) & tableHtml5
+                                PrintLine(1, strPY)
+                            End If
+                        Else
+                            strPY = tableHtml6 & tableHtml5
+                            PrintLine(1, strPY)
+                        End If
+                    Next
+                    strPY = tableHtml7
+                    PrintLine(1, strPY)
+                    strPY = tableHtml8
+                    PrintLine(1, strPY)
+                    PrintLine(1, tableHtml2)
+                    bytesHtml3 = fc3.GetBytes(strCN)
+                    For inti = ((intLen * ivi - 1) * 2) To intCNLen * 2 - 1 Step 2
+                        iUnique = ((bytesHtml3(inti + 1) * 256) + bytesHtml3(inti))
+                        strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                        PrintLine(1, strPY)
+                    Next
+                Else
+                    ivi = ivi
+                    ' With exactly one full row (30 to 59 characters), everything after the first
+                    ' row goes into this one remainder row, starting at character 30.
+                    For inti = intLen To intCNLen
+                        strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
+                        If strCommand >= 97 Or strCommand >= 122 Then
+                            ReDim Preserve punctuation(inti)
+                            punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
+                            If IsNumeric(punctuation(inti)) Then
+                                strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                                PrintLine(1, strPY)
+                            Else
+                                strPY = tableHtml3 & "5" & tableHtml4
+                                PrintLine(1, strPY)
+                            End If
+                            If IsNumeric(punctuation(inti)) Then
+                                strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
+                                strPY = strPuctuations(inti) & tableHtml5
+                                PrintLine(1, strPY)
+                            Else
+                                strPY = strPuctuations(inti) & tableHtml5
+                                PrintLine(1, strPY)
+                            End If
+                        Else
+                            strPY = tableHtml6 & tableHtml5
+                            PrintLine(1, strPY)
+                        End If
+                    Next
+                    strPY = tableHtml7
+                    PrintLine(1, strPY)
+                    strPY = tableHtml8
+                    PrintLine(1, strPY)
+                    PrintLine(1, tableHtml2)
+                    bytesHtml5 = fc3.GetBytes(strCN)
+                    For inti = (intLen - 1) * 2 To intCNLen * 2 - 1 Step 2
+                        iUnique = ((bytesHtml5(inti + 1) * 256) + bytesHtml5(inti))
+                        strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                        PrintLine(1, strPY)
+                    Next
+                End If
+            End If
+            PrintLine(1, tableHtml7)
+            PrintLine(1, bodyClose)
+            intq = intq + 1
+        End While
+        PrintLine(1, headHtml4)
+        PrintLine(1, headHtml5)
+        ' The file has to be closed before navigating so the browser reads the complete page.
+        FileClose(1)
+        intq = intq
+        cn.Close()
+        ' A local path becomes a file URI, and the browser loads the page from disk.
+        WebBrowser1.Url = New Uri(allHtmlPath)
+    End Sub
+End Class

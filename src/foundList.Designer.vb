@@ -1,0 +1,43 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class foundList
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(foundList))
+        Me.lvwFoundVerses = New System.Windows.Forms.ListView
+        Me.SuspendLayout()
+        '
+        'lvwFoundVerses
+        '
+        resources.ApplyResources(Me.lvwFoundVerses, "lvwFoundVerses")
+        Me.lvwFoundVerses.Name = "lvwFoundVerses"
+        Me.lvwFoundVerses.UseCompatibleStateImageBehavior = False
+        Me.lvwFoundVerses.View = System.Windows.Forms.View.Details
+        '
+        'foundList
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.lvwFoundVerses)
+        Me.Name = "foundList"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents lvwFoundVerses As System.Windows.Forms.ListView
+End Class
