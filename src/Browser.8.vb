@@ -351,4 +351,62 @@ Partial Public Class Browser
         End If
     End Sub
 
+    ''' <summary>
+    ''' Sets the paths of the program's files (all in its own folder), restores the script and the
+    ''' chapter saved in LastStudy.xml and shows that chapter.
+    ''' </summary>
+    Private Sub Browser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim appPath As String = My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar
+        Dim lastStudy As String
+
+        connectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "pyBible.mdb"
+        xmlPath = appPath & "WebSites.xml"
+        xmlBMPath = appPath & "BookMarks.xml"
+        xmlLSPath = appPath & "LastStudy.xml"
+        helpPath = appPath & "help.htm"
+        helpSPath = appPath & "helpS.htm"
+        ' The pages are written beside the tone images 1.gif to 5.gif that they show.
+        tempPathString = appPath & "temp" & IO.Path.DirectorySeparatorChar
+
+        ' Book number followed by the 3-digit chapter, as Browser_Disposed writes it.
+        lastStudy = getLastStudyID()
+        setBtnLang()
+        tsbOnOffCW.Enabled = True
+        tsbOnOffPY.Enabled = True
+        tsbManageBM.Enabled = True
+        AddToolStripButtons()
+
+        strBookNr = Mid(lastStudy, 1, Len(lastStudy) - 3)
+        ChapterNr.Text = CInt(Mid(lastStudy, Len(lastStudy) - 2))
+        strChapterNr = ChapterNr.Text
+        selectButton(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds ToolStrip3 with one button for each web site in the list at xmlPath. A button opens
+    ''' its URL in WebBrowser1.
+    ''' </summary>
+    Public Sub AddToolStripButtons()
+        ToolStrip3.Items.Clear()
+        xmldoc.Load(xmlPath)
+        For Each site As XmlNode In xmldoc.SelectNodes("/WebSites/WebSite")
+            Dim tsbSite As New ToolStripButton(site("Name").InnerText)
+            tsbSite.Tag = site("URL").InnerText
+            AddHandler tsbSite.Click, AddressOf tsbSite_Click
+            ToolStrip3.Items.Add(tsbSite)
+        Next
+    End Sub
+
+    Private Sub tsbSite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        WebBrowser1.Url = New System.Uri(CStr(CType(sender, ToolStripButton).Tag))
+    End Sub
+
+    Private Sub tsbManage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbManage.Click
+        Sites.Show()
+    End Sub
+
+    Private Sub tsbWiseKid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbWiseKid.Click
+        WebBrowser1.Url = New System.Uri("http://www.publisher.example/WiseKid/index.htm")
+    End Sub
+
 End Class

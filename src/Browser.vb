@@ -15,6 +15,7 @@ Partial Public Class Browser
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbWebSite1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbMelsaRex As System.Windows.Forms.ToolStripButton
 
     ''' <summary>
     ''' These fields start as empty strings rather than Nothing, so string calls and comparisons on
