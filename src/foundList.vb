@@ -424,11 +424,12 @@ Public Class foundList
             Browser.ChapterNr.Text = CStr(nBookNr)
             strVerseNr = Mid(strVerseID, Len(strBookNr) + 4, 3)
 
+            ' Shown first, so its Load does not clear the fields filled below.
+            BookMarks.Show()
             BookMarks.txtBookID.Text = cvtoBookName(strBookNr)
             BookMarks.txtChapID.Text = CStr(nBookNr)
             ' CInt drops the verse's leading zeros, so "016" becomes 16.
             BookMarks.txtVerseID.Text = CStr(CInt(strVerseNr))
-            BookMarks.Show()
         End If
     End Sub
 
