@@ -24,14 +24,10 @@ Public Class BookMarkTests
                 Assert.Equal("書 簽 管 理 （共 2 個）", bm.Text)
                 Assert.Equal("書 簽 儲 存", Answer(Sub() bm.btnOK.PerformClick()))
                 bm.Close()
-                Assert.Equal({"神 愛 世 人 約 翰 福 音 3 16", "起 初 創 世 紀 1 1"}, Rows(OpenBookMarksAgain(b)))
+                b.tsbManageBM.PerformClick()
+                Assert.Equal({"神 愛 世 人 約 翰 福 音 3 16", "起 初 創 世 紀 1 1"}, Rows(Forms.BookMarks.lvwBookMarks))
             End Sub)
     End Sub
-
-    Private Function OpenBookMarksAgain(ByVal b As Browser) As ListView
-        b.tsbManageBM.PerformClick()
-        Return Forms.BookMarks.lvwBookMarks
-    End Function
 
     <Fact>
     Public Sub BookmarkEditsNeedEveryFieldAndActOnTheSelectedRow()
