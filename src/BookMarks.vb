@@ -246,8 +246,9 @@ Partial Public Class BookMarks
         Dim lsChapID As String
         Dim lsVerseID As String
 
-        ' Assumes a row is selected. The sub-item order Text, book, chapter, verse matches the
-        ' columns and saveXML.
+        ' A ctrl-click can leave no row selected; the fields then keep their text. The sub-item
+        ' order Text, book, chapter, verse matches the columns and saveXML.
+        If lvwBookMarks.SelectedItems.Count = 0 Then Return
         lsIndex = lvwBookMarks.SelectedItems(0).Index
         lsDesc = lvwBookMarks.SelectedItems(0).Text
         lsBookID = lvwBookMarks.SelectedItems(0).SubItems(1).Text
@@ -780,12 +781,12 @@ ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvwBookMarks.Colum
             End If
             s_ignoreHover = True
 
-            ' The point is converted to form coordinates, so the list's Top is subtracted from y.
+            ' The point is converted to form coordinates, so the list's Left and Top are subtracted.
             ' For example, with Top 137, a form y of 200 becomes list y 63.
             ht = CType(lvwBookMarks.Top.ToString, Integer)
             Dim p As Point = Me.PointToClient(New Point(e.X, e.Y))
 
-            Dim dragToItem As ListViewItem = lvwBookMarks.GetItemAt(p.X, p.Y - ht)
+            Dim dragToItem As ListViewItem = lvwBookMarks.GetItemAt(p.X - lvwBookMarks.Left, p.Y - ht)
             If dragToItem Is Nothing Then
                 s_ignoreHover = False
                 Return

@@ -42,9 +42,7 @@ Partial Public Class Browser
         Dim strScript1 As String
         Dim sUni As System.Text.Encoding = System.Text.Encoding.Unicode
         ' Any runtime error, such as a non-numeric VerseID, a missing file path or a failed query,
-        ' is skipped and the next statement runs. Failures here never reach the caller, and the
-        ' browser may show a partial or stale page.
-        On Error Resume Next
+        ' ends the method and reaches the caller; the browser keeps the page it showed before.
         Dim Unic() As Byte
         Dim Strtemp As String
         Dim tempVerse As String

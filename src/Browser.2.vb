@@ -69,7 +69,7 @@ Partial Public Class Browser
         VNbr(7) = "017" : VNbr(8) = "022" : VNbr(9) = "027" : VNbr(10) = "027" : VNbr(11) = "015" : VNbr(12) = "025" : 'ok!
         VNbr(13) = "023" : VNbr(14) = "052" : VNbr(15) = "035" : VNbr(16) = "023" : VNbr(17) = "058" : VNbr(18) = "030" : 'ok!
         VNbr(19) = "024" : VNbr(20) = "042" : VNbr(21) = "015" : VNbr(22) = "023" : VNbr(23) = "029" : VNbr(24) = "022" : 'ok!
-        VNbr(25) = "043" : VNbr(26) = "025" : VNbr(27) = "012" : VNbr(28) = "025" : VNbr(29) = "011" : VNbr(30) = "031" : 'ok!
+        VNbr(25) = "044" : VNbr(26) = "025" : VNbr(27) = "012" : VNbr(28) = "025" : VNbr(29) = "011" : VNbr(30) = "031" : 'ok!
         VNbr(31) = "013"
         strChapterNr = ChapterNr.Text
         If Len(strChapterNr) = 1 Then strChapterNr = "00" & strChapterNr
@@ -86,7 +86,7 @@ Partial Public Class Browser
 
         lblBook.Text = TSButton10.Text
         ' Two-digit book numbers make the IDs one character longer. For example, chapter 3 spans
-        ' "10003000" to "10003038". Chapter and verse keep fixed widths, so everything before the
+        ' "10003000" to "10003039". Chapter and verse keep fixed widths, so everything before the
         ' last six digits is the book number.
         strBookNr = "10"
         totalChapNbr = 24
@@ -95,7 +95,7 @@ Partial Public Class Browser
             strChapterNr = 1
         End If
         ReDim Preserve VNbr(totalChapNbr)
-        VNbr(1) = "027" : VNbr(2) = "032" : VNbr(3) = "038" : VNbr(4) = "012" : VNbr(5) = "025" : VNbr(6) = "023" : 'ok!
+        VNbr(1) = "027" : VNbr(2) = "032" : VNbr(3) = "039" : VNbr(4) = "012" : VNbr(5) = "025" : VNbr(6) = "023" : 'ok!
         VNbr(7) = "029" : VNbr(8) = "018" : VNbr(9) = "013" : VNbr(10) = "019" : VNbr(11) = "027" : VNbr(12) = "031" : 'ok!
         VNbr(13) = "039" : VNbr(14) = "033" : VNbr(15) = "037" : VNbr(16) = "023" : VNbr(17) = "029" : VNbr(18) = "033" : 'ok!
         VNbr(19) = "043" : VNbr(20) = "026" : VNbr(21) = "022" : VNbr(22) = "051" : VNbr(23) = "039" : VNbr(24) = "025" : 'ok!
@@ -171,10 +171,10 @@ Partial Public Class Browser
             strChapterNr = 1
         End If
         ReDim Preserve VNbr(totalChapNbr)
-        VNbr(1) = "054" : VNbr(2) = "055" : VNbr(3) = "024" : VNbr(4) = "042" : VNbr(5) = "026" : VNbr(6) = "081" : 'ok!
+        VNbr(1) = "054" : VNbr(2) = "055" : VNbr(3) = "024" : VNbr(4) = "043" : VNbr(5) = "026" : VNbr(6) = "081" : 'ok!
         VNbr(7) = "040" : VNbr(8) = "040" : VNbr(9) = "044" : VNbr(10) = "014" : VNbr(11) = "047" : VNbr(12) = "040" : 'ok!
-        VNbr(13) = "014" : VNbr(14) = "017" : VNbr(15) = "029" : VNbr(16) = "041" : VNbr(17) = "027" : VNbr(18) = "017" : 'ok!
-        VNbr(19) = "019" : VNbr(20) = "008" : VNbr(21) = "031" : VNbr(22) = "018" : VNbr(23) = "032" : VNbr(24) = "031" : 'ok!
+        VNbr(13) = "014" : VNbr(14) = "017" : VNbr(15) = "029" : VNbr(16) = "043" : VNbr(17) = "027" : VNbr(18) = "017" : 'ok!
+        VNbr(19) = "019" : VNbr(20) = "008" : VNbr(21) = "031" : VNbr(22) = "019" : VNbr(23) = "032" : VNbr(24) = "031" : 'ok!
         VNbr(25) = "031" : VNbr(26) = "032" : VNbr(27) = "034" : VNbr(28) = "021" : VNbr(29) = "030" : 'ok!
         strChapterNr = ChapterNr.Text
         If Len(strChapterNr) = 1 Then strChapterNr = "00" & strChapterNr
@@ -201,7 +201,7 @@ Partial Public Class Browser
         VNbr(7) = "022" : VNbr(8) = "018" : VNbr(9) = "031" : VNbr(10) = "019" : VNbr(11) = "023" : VNbr(12) = "016" : 'ok!
         VNbr(13) = "022" : VNbr(14) = "015" : VNbr(15) = "019" : VNbr(16) = "014" : VNbr(17) = "019" : VNbr(18) = "034" : 'ok!
         VNbr(19) = "011" : VNbr(20) = "037" : VNbr(21) = "020" : VNbr(22) = "012" : VNbr(23) = "021" : VNbr(24) = "027" : 'ok!
-        VNbr(25) = "028" : VNbr(26) = "023" : VNbr(27) = "009" : VNbr(28) = "027" : VNbr(29) = "036" : VNbr(30) = "026" : 'ok!
+        VNbr(25) = "028" : VNbr(26) = "023" : VNbr(27) = "009" : VNbr(28) = "027" : VNbr(29) = "036" : VNbr(30) = "027" : 'ok!
         VNbr(31) = "021" : VNbr(32) = "033" : VNbr(33) = "025" : VNbr(34) = "033" : VNbr(35) = "027" : VNbr(36) = "023" : 'ok!
         strChapterNr = ChapterNr.Text
         If Len(strChapterNr) = 1 Then strChapterNr = "00" & strChapterNr
@@ -248,7 +248,7 @@ Partial Public Class Browser
         End If
         ReDim Preserve VNbr(totalChapNbr)
         VNbr(1) = "011" : VNbr(2) = "020" : VNbr(3) = "032" : VNbr(4) = "023" : VNbr(5) = "019" : VNbr(6) = "019" : 'ok!
-        VNbr(7) = "073" : VNbr(8) = "018" : VNbr(9) = "038" : VNbr(10) = "039" : VNbr(11) = "036" : VNbr(12) = "046" : 'ok!
+        VNbr(7) = "073" : VNbr(8) = "018" : VNbr(9) = "038" : VNbr(10) = "039" : VNbr(11) = "036" : VNbr(12) = "047" : 'ok!
         VNbr(13) = "031" : 'ok!
         strChapterNr = ChapterNr.Text
         If Len(strChapterNr) = 1 Then strChapterNr = "00" & strChapterNr
@@ -297,7 +297,7 @@ Partial Public Class Browser
             strChapterNr = 1
         End If
         ReDim Preserve VNbr(totalChapNbr)
-        VNbr(1) = "022" : VNbr(2) = "013" : VNbr(3) = "025" : VNbr(4) = "021" : VNbr(5) = "027" : VNbr(6) = "030" : 'ok!
+        VNbr(1) = "022" : VNbr(2) = "013" : VNbr(3) = "026" : VNbr(4) = "021" : VNbr(5) = "027" : VNbr(6) = "030" : 'ok!
         VNbr(7) = "021" : VNbr(8) = "022" : VNbr(9) = "035" : VNbr(10) = "022" : VNbr(11) = "020" : VNbr(12) = "025" : 'ok!
         VNbr(13) = "028" : VNbr(14) = "022" : VNbr(15) = "035" : VNbr(16) = "022" : VNbr(17) = "016" : VNbr(18) = "021" : 'ok!
         VNbr(19) = "029" : VNbr(20) = "029" : VNbr(21) = "034" : VNbr(22) = "030" : VNbr(23) = "017" : VNbr(24) = "025" : 'ok!
@@ -335,11 +335,11 @@ Partial Public Class Browser
         VNbr(31) = "024" : VNbr(32) = "011" : VNbr(33) = "022" : VNbr(34) = "022" : VNbr(35) = "028" : VNbr(36) = "012" : 'ok!
         VNbr(37) = "040" : VNbr(38) = "022" : VNbr(39) = "013" : VNbr(40) = "017" : VNbr(41) = "013" : VNbr(42) = "011" : 'ok!
         VNbr(43) = "005" : VNbr(44) = "026" : VNbr(45) = "017" : VNbr(46) = "011" : VNbr(47) = "009" : VNbr(48) = "014" : 'ok!
-        VNbr(49) = "019" : VNbr(50) = "023" : VNbr(51) = "019" : VNbr(52) = "009" : VNbr(53) = "006" : VNbr(54) = "007" : 'ok!
+        VNbr(49) = "020" : VNbr(50) = "023" : VNbr(51) = "019" : VNbr(52) = "009" : VNbr(53) = "006" : VNbr(54) = "007" : 'ok!
         VNbr(55) = "023" : VNbr(56) = "013" : VNbr(57) = "011" : VNbr(58) = "011" : VNbr(59) = "017" : VNbr(60) = "012" : 'ok!
-        VNbr(61) = "008" : VNbr(62) = "012" : VNbr(63) = "010" : VNbr(64) = "010" : VNbr(65) = "013" : VNbr(66) = "020" : 'ok!
+        VNbr(61) = "008" : VNbr(62) = "012" : VNbr(63) = "011" : VNbr(64) = "010" : VNbr(65) = "013" : VNbr(66) = "020" : 'ok!
         VNbr(67) = "007" : VNbr(68) = "035" : VNbr(69) = "036" : VNbr(70) = "005" : VNbr(71) = "024" : VNbr(72) = "020" : 'ok!
-        VNbr(73) = "028" : VNbr(74) = "023" : VNbr(75) = "010" : VNbr(76) = "011" : VNbr(77) = "020" : VNbr(78) = "072" : 'ok!
+        VNbr(73) = "028" : VNbr(74) = "023" : VNbr(75) = "010" : VNbr(76) = "012" : VNbr(77) = "020" : VNbr(78) = "072" : 'ok!
         VNbr(79) = "013" : VNbr(80) = "019" : VNbr(81) = "016" : VNbr(82) = "008" : VNbr(83) = "018" : VNbr(84) = "012" : 'ok!
         VNbr(85) = "013" : VNbr(86) = "017" : VNbr(87) = "007" : VNbr(88) = "018" : VNbr(89) = "052" : VNbr(90) = "017" : 'ok!
         VNbr(91) = "016" : VNbr(92) = "015" : VNbr(93) = "005" : VNbr(94) = "023" : VNbr(95) = "011" : VNbr(96) = "013" : 'ok!
@@ -348,7 +348,7 @@ Partial Public Class Browser
         VNbr(109) = "031" : VNbr(110) = "007" : VNbr(111) = "010" : VNbr(112) = "010" : VNbr(113) = "009" : VNbr(114) = "008" : 'ok!
         ' Chapter 119 has 176 verses, the largest entry, and it still fits the three-digit verse
         ' part: "19119000" to "19119176".
-        VNbr(115) = "018" : VNbr(116) = "018" : VNbr(117) = "002" : VNbr(118) = "029" : VNbr(119) = "176" : VNbr(120) = "007" : 'ok!
+        VNbr(115) = "018" : VNbr(116) = "019" : VNbr(117) = "002" : VNbr(118) = "029" : VNbr(119) = "176" : VNbr(120) = "007" : 'ok!
         VNbr(121) = "008" : VNbr(122) = "009" : VNbr(123) = "004" : VNbr(124) = "008" : VNbr(125) = "005" : VNbr(126) = "006" : 'ok!
         VNbr(127) = "005" : VNbr(128) = "006" : VNbr(129) = "008" : VNbr(130) = "008" : VNbr(131) = "003" : VNbr(132) = "018" : 'ok!
         VNbr(133) = "003" : VNbr(134) = "003" : VNbr(135) = "021" : VNbr(136) = "026" : VNbr(137) = "009" : VNbr(138) = "008" : 'ok!

@@ -38,8 +38,8 @@ Partial Public Class Browser
         strTotalVerseNbr(6) = "035" : strTotalVerseNbr(7) = "027" : strTotalVerseNbr(8) = "036" : strTotalVerseNbr(9) = "018" : strTotalVerseNbr(10) = "032"
         strTotalVerseNbr(11) = "031" : strTotalVerseNbr(12) = "028" : strTotalVerseNbr(13) = "025" : strTotalVerseNbr(14) = "035" : strTotalVerseNbr(15) = "033"
         strTotalVerseNbr(16) = "033" : strTotalVerseNbr(17) = "028" : strTotalVerseNbr(18) = "024" : strTotalVerseNbr(19) = "029" : strTotalVerseNbr(20) = "030"
-        strTotalVerseNbr(21) = "031" : strTotalVerseNbr(22) = "029" : strTotalVerseNbr(23) = "034" : strTotalVerseNbr(24) = "034" : strTotalVerseNbr(25) = "028"
-        strTotalVerseNbr(26) = "027" : strTotalVerseNbr(27) = "027" : strTotalVerseNbr(28) = "028" : strTotalVerseNbr(29) = "027" : strTotalVerseNbr(30) = "033"
+        strTotalVerseNbr(21) = "031" : strTotalVerseNbr(22) = "029" : strTotalVerseNbr(23) = "035" : strTotalVerseNbr(24) = "034" : strTotalVerseNbr(25) = "028"
+        strTotalVerseNbr(26) = "028" : strTotalVerseNbr(27) = "027" : strTotalVerseNbr(28) = "028" : strTotalVerseNbr(29) = "027" : strTotalVerseNbr(30) = "033"
         strTotalVerseNbr(31) = "031"
         ' The chapter is read from the box rather than from the earlier reset value, so the reset
         ' only counts because it rewrote the box text.
@@ -78,7 +78,7 @@ exitsub:
         ' The entries for chapters 1 to 12 must stay three-digit strings to keep the identifier
         ' width at eight characters.
         strTotalVerseNbr(1) = "018" : strTotalVerseNbr(2) = "026" : strTotalVerseNbr(3) = "022" : strTotalVerseNbr(4) = "016" : strTotalVerseNbr(5) = "020"
-        strTotalVerseNbr(6) = "012" : strTotalVerseNbr(7) = "028" : strTotalVerseNbr(8) = "017" : strTotalVerseNbr(9) = "018" : strTotalVerseNbr(10) = "020"
+        strTotalVerseNbr(6) = "012" : strTotalVerseNbr(7) = "029" : strTotalVerseNbr(8) = "017" : strTotalVerseNbr(9) = "018" : strTotalVerseNbr(10) = "020"
         strTotalVerseNbr(11) = "010" : strTotalVerseNbr(12) = "014"
         strChapterNr = Me.ChapterNr.Text
         If Len(strChapterNr) = 1 Then strChapterNr = "00" & strChapterNr Else If Len(strChapterNr) = 2 Then strChapterNr = "0" & strChapterNr
@@ -179,9 +179,9 @@ exitsub:
         strTotalVerseNbr(16) = "021" : strTotalVerseNbr(17) = "027" : strTotalVerseNbr(18) = "023" : strTotalVerseNbr(19) = "015" : strTotalVerseNbr(20) = "018"
         strTotalVerseNbr(21) = "014" : strTotalVerseNbr(22) = "030" : strTotalVerseNbr(23) = "040" : strTotalVerseNbr(24) = "010" : strTotalVerseNbr(25) = "038"
         strTotalVerseNbr(26) = "024" : strTotalVerseNbr(27) = "022" : strTotalVerseNbr(28) = "017" : strTotalVerseNbr(29) = "032" : strTotalVerseNbr(30) = "024"
-        strTotalVerseNbr(31) = "040" : strTotalVerseNbr(32) = "044" : strTotalVerseNbr(33) = "026" : strTotalVerseNbr(34) = "020" : strTotalVerseNbr(35) = "019"
+        strTotalVerseNbr(31) = "040" : strTotalVerseNbr(32) = "044" : strTotalVerseNbr(33) = "026" : strTotalVerseNbr(34) = "022" : strTotalVerseNbr(35) = "019"
         strTotalVerseNbr(36) = "032" : strTotalVerseNbr(37) = "021" : strTotalVerseNbr(38) = "028" : strTotalVerseNbr(39) = "018" : strTotalVerseNbr(40) = "016"
-        strTotalVerseNbr(41) = "018" : strTotalVerseNbr(42) = "022" : strTotalVerseNbr(43) = "012" : strTotalVerseNbr(44) = "030" : strTotalVerseNbr(45) = "005"
+        strTotalVerseNbr(41) = "018" : strTotalVerseNbr(42) = "022" : strTotalVerseNbr(43) = "013" : strTotalVerseNbr(44) = "030" : strTotalVerseNbr(45) = "005"
         strTotalVerseNbr(46) = "028" : strTotalVerseNbr(47) = "007" : strTotalVerseNbr(48) = "047" : strTotalVerseNbr(49) = "039" : strTotalVerseNbr(50) = "046"
         strTotalVerseNbr(51) = "064" : strTotalVerseNbr(52) = "034"
         strChapterNr = Me.ChapterNr.Text
@@ -236,11 +236,11 @@ exitsub:
         strTotalVerseNbr(1) = "028" : strTotalVerseNbr(2) = "010" : strTotalVerseNbr(3) = "027" : strTotalVerseNbr(4) = "017" : strTotalVerseNbr(5) = "017"
         strTotalVerseNbr(6) = "014" : strTotalVerseNbr(7) = "027" : strTotalVerseNbr(8) = "018" : strTotalVerseNbr(9) = "011" : strTotalVerseNbr(10) = "022"
         strTotalVerseNbr(11) = "025" : strTotalVerseNbr(12) = "028" : strTotalVerseNbr(13) = "023" : strTotalVerseNbr(14) = "023" : strTotalVerseNbr(15) = "008"
-        strTotalVerseNbr(16) = "062" : strTotalVerseNbr(17) = "024" : strTotalVerseNbr(18) = "031" : strTotalVerseNbr(19) = "014" : strTotalVerseNbr(20) = "049"
+        strTotalVerseNbr(16) = "063" : strTotalVerseNbr(17) = "024" : strTotalVerseNbr(18) = "032" : strTotalVerseNbr(19) = "014" : strTotalVerseNbr(20) = "049"
         strTotalVerseNbr(21) = "032" : strTotalVerseNbr(22) = "031" : strTotalVerseNbr(23) = "049" : strTotalVerseNbr(24) = "027" : strTotalVerseNbr(25) = "017"
         strTotalVerseNbr(26) = "021" : strTotalVerseNbr(27) = "036" : strTotalVerseNbr(28) = "026" : strTotalVerseNbr(29) = "021" : strTotalVerseNbr(30) = "026"
         strTotalVerseNbr(31) = "018" : strTotalVerseNbr(32) = "032" : strTotalVerseNbr(33) = "033" : strTotalVerseNbr(34) = "031" : strTotalVerseNbr(35) = "015"
-        strTotalVerseNbr(36) = "038" : strTotalVerseNbr(37) = "028" : strTotalVerseNbr(38) = "023" : strTotalVerseNbr(39) = "028" : strTotalVerseNbr(40) = "049"
+        strTotalVerseNbr(36) = "038" : strTotalVerseNbr(37) = "028" : strTotalVerseNbr(38) = "023" : strTotalVerseNbr(39) = "029" : strTotalVerseNbr(40) = "049"
         strTotalVerseNbr(41) = "026" : strTotalVerseNbr(42) = "020" : strTotalVerseNbr(43) = "027" : strTotalVerseNbr(44) = "031" : strTotalVerseNbr(45) = "025"
         strTotalVerseNbr(46) = "024" : strTotalVerseNbr(47) = "023" : strTotalVerseNbr(48) = "035"
         strChapterNr = Me.ChapterNr.Text

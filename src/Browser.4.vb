@@ -535,7 +535,7 @@ Partial Public Class Browser
         strChapter(4) = "054"
         strChapter(5) = "047"
         strChapter(6) = "071"
-        strChapter(7) = "052"
+        strChapter(7) = "053"
         strChapter(8) = "059"
         strChapter(9) = "041"
         strChapter(10) = "042"

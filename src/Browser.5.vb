@@ -129,7 +129,7 @@ Partial Public Class Browser
         ReDim Preserve lastVerseid(DBTier.totalChapNbr)
 
         lastVerseid(1) = "029"
-        lastVerseid(2) = "022"
+        lastVerseid(2) = "023"
         lastVerseid(3) = "025"
         lastVerseid(4) = "018"
 

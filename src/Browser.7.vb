@@ -69,9 +69,8 @@ Partial Public Class Browser
         Dim mostHeader2 As String
         Dim tableHtml2 As String
         Dim fc3 As Encoding = Encoding.Unicode
-        ' From here on, any runtime error skips to the next statement instead of ending the
-        ' method, so a verse that throws still produces output and the file still gets closed.
-        On Error Resume Next
+        ' A runtime error, such as a verse with fewer pinyin tokens than characters, ends the
+        ' method and reaches the caller instead of writing wrong cells.
         Dim spacestr As String = " "
         Dim headHtml3 As String
         Dim intq As Integer = 0
@@ -191,7 +190,6 @@ Partial Public Class Browser
                         For intj = n To inti + 1 Step -1
                             strPuctuations(intj) = strPuctuations(intj - 1)
                         Next
-                        n = n - 1
                         strPuctuations(inti) = ","
                     End If
                 End If
@@ -277,13 +275,14 @@ Partial Public Class Browser
                 Dim fontTest As Font
                 fontTest = New Font("Tahoma", 9)
                 fTotalSize = grfx.MeasureString(strTotal, fontTest)
+                fontTest.Dispose()
+                grfx.Dispose()
                 'Check to see if it meets the condition
                 If fTotalSize.Width > (744) Then
                     fTotalSize.Width = fTotalSize.Width
                     i2 = i2 - 1
                     Exit For
                 End If
-                grfx.Dispose()
             Next
             PrintLine(1, tableHtml1)
             ' This blank 30-wide cell sits above the verse-number cell of the character row, so
@@ -388,9 +387,6 @@ Partial Public Class Browser
                 Next
                 PrintLine(1, tableHtml7)
                 PrintLine(1, bodyClose)
-                PrintLine(1, tableHtml1)
-                strPY = mostHeader & mostClose
-                PrintLine(1, strPY)
                 If ivi > 1 Then
                     For intj = 1 To (ivi - 1)
                         PrintLine(1, tableHtml1)
@@ -482,6 +478,9 @@ Partial Public Class Browser
                     Next
                 Else
                     ivi = ivi
+                    PrintLine(1, tableHtml1)
+                    strPY = mostHeader & mostClose
+                    PrintLine(1, strPY)
                     ' With exactly one full row (30 to 59 characters), everything after the first
                     ' row goes into this one remainder row, starting at character 30.
                     For inti = intLen To intCNLen

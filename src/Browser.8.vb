@@ -328,8 +328,9 @@ Partial Public Class Browser
     Private Sub Browser_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Dim tmpBCVid As String
 
-        ' Book and chapter are joined with no separator, so book "1" and chapter "5" give "15".
-        tmpBCVid = strBookNr & strChapterNr
+        ' Book and the chapter as 3 digits are joined with no separator, so book "1" and chapter
+        ' "5" give "1005", as Browser_Load reads it back.
+        tmpBCVid = strBookNr & Format(Val(strChapterNr), "000")
         saveParams(cfontSimpFlag, tmpBCVid)
     End Sub
 

@@ -31,8 +31,8 @@ Partial Public Class Browser
         Dim PYtdStartTag2Str, PYTrEndTag, PYtdStartTag3Chinese, PYtdStartTag1 As String
         Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
 
-        'On Error instruction ignores any error in this sub
-        On Error Resume Next
+        ' Any error, such as a database that can't be opened or a reading with fewer entries than
+        ' the verse has characters, ends this sub and reaches the caller.
 
         PYMark = " "
         Dim htmHeadMetacf8Apost As String
@@ -109,7 +109,7 @@ Partial Public Class Browser
 
         PrintLine(1, htmHeadMetacf8Apost)
 
-        ' Each verse is written as its own table.
+        ' Each verse is written as its own table, or a table for each row of a long verse.
         While rdr2.Read
 
             i = 0
@@ -194,7 +194,6 @@ Partial Public Class Browser
                                 demSplit2(k) = demSplit2(k - 1)
                             Next
 
-                            i = i - 1
                             demSplit2(charInt) = ","
                         End If
                     End If
@@ -343,7 +342,10 @@ Partial Public Class Browser
                 thnewline2 = thnewline2 & demSplit2(k) & " "
                 pagestrLine = CreateGraphics()
                 destrk2 = New SizeF
-                destrk2 = pagestrLine.MeasureString(thnewline2, New Font("Tahoma", 9))
+                Dim tahoma As New Font("Tahoma", 9)
+                destrk2 = pagestrLine.MeasureString(thnewline2, tahoma)
+                tahoma.Dispose()
+                pagestrLine.Dispose()
 
                 'Measure Width of string thnewline2 to determine if auto-wrap and find start position
 
@@ -352,8 +354,6 @@ Partial Public Class Browser
                     k = k - 1
                     Exit For
                 End If
-
-                pagestrLine.Dispose()
             Next
 
             PrintLine(1, PYtdStartTag2mainbody)
@@ -462,10 +462,8 @@ Partial Public Class Browser
                 Next
 
                 'htm structure-body part-row is assembled
-                PYbodyString = (PYTrEndTag)
+                PYbodyString = (PYTrEndTag & PYTableEndTag)
                 PrintLine(1, PYbodyString)
-
-                PrintLine(1, PYtdStartTag2mainbody)
 
                 ' With 26 to 51 characters, vsSum is 1 and the Else branch writes entries 26 to
                 ' the end in one row.
@@ -475,7 +473,7 @@ Partial Public Class Browser
 
                         PrintLine(1, PYtdStartTag2mainbody)
 
-                        PrintLine(1, PYtdStartTag1)
+                        PrintLine(1, PYtdStartTag1 & PYtdEndTag1)
 
                         For charInt = (dbLinesPerPage * demCurrentVerse) To (dbLinesPerPage * (demCurrentVerse + 1) - 1)
 
@@ -516,7 +514,7 @@ Partial Public Class Browser
                             End If
                         Next
 
-                        PYbodyString = (PYTrEndTag)
+                        PYbodyString = (PYTrEndTag & PYTableEndTag)
                         PrintLine(1, (PYbodyString))
 
                     Next
@@ -566,6 +564,8 @@ Partial Public Class Browser
                     PrintLine(1, PYbodyString)
 
                 Else
+
+                    PrintLine(1, PYtdStartTag2mainbody)
 
                     PYbodyString = (PYtdStartTag1 & PYtdEndTag1)
                     PrintLine(1, PYbodyString)

@@ -84,21 +84,21 @@ Public Class DBTier
         ' must therefore match the procedure's parameter order.
         With OleDbParameter
             .ParameterName = "VNbr"
-            .OleDbType = OleDbType.VarChar
+            .OleDbType = OleDbType.Integer
             .Value = VNbr
         End With
         OleDbCommand.Parameters.Add(OleDbParameter)
 
         With OleDbParameter2
             .ParameterName = "Verse"
-            .OleDbType = OleDbType.Integer
+            .OleDbType = OleDbType.VarChar
             .Value = Verse
         End With
         OleDbCommand.Parameters.Add(OleDbParameter2)
 
         With OleDbParameter3
             .ParameterName = "VersePY"
-            .OleDbType = OleDbType.Integer
+            .OleDbType = OleDbType.VarChar
             .Value = VersePY
         End With
         OleDbCommand.Parameters.Add(OleDbParameter3)
@@ -271,13 +271,15 @@ Public Class DBTier
 
             Dim i As Integer = VNbr
             ' If no row matches, Read returns False and GetString throws. The catch then shows the
-            ' message, and strVerse and strVersePY keep their previous values.
+            ' message, strVerse and strVersePY keep their previous values, and the connection is
+            ' closed all the same.
             OleDbDataReader.Read()
             strVerse = OleDbDataReader.GetString(1)
             strVersePY = OleDbDataReader.GetString(2)
-            OleDbConnection.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            OleDbConnection.Close()
         End Try
     End Sub
 
@@ -312,9 +314,10 @@ Public Class DBTier
             OleDbDataReader.Read()
             strVerse = OleDbDataReader.GetString(1)
             strVersePY = OleDbDataReader.GetString(2)
-            OleDbConnection.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            OleDbConnection.Close()
         End Try
     End Sub
 

@@ -143,6 +143,8 @@ Public Class Sites
         Dim wbSite As String
         Dim webURL As String
 
+        ' A ctrl-click can leave no row selected; the fields then keep their text.
+        If lvwWebSites.SelectedItems.Count = 0 Then Exit Sub
         selIdx = lvwWebSites.SelectedItems(0).Index
 
         wbSite = lvwWebSites.SelectedItems(0).Text
@@ -266,8 +268,9 @@ Public Class Sites
 
             'convert screen coordinates to client coordinates
             Dim MouseCoords As Point = Me.PointToClient(New System.Drawing.Point(e.X, e.Y))
-            ' MouseCoords is form-relative, so subtracting the list's Top gives a list-relative Y.
-            Dim myLI As ListViewItem = lvwWebSites.GetItemAt(MouseCoords.X, MouseCoords.Y - topPos)
+            ' MouseCoords is form-relative, so subtracting the list's Left and Top gives list-relative
+            ' X and Y.
+            Dim myLI As ListViewItem = lvwWebSites.GetItemAt(MouseCoords.X - lvwWebSites.Left, MouseCoords.Y - topPos)
 
             If (myLI Is Nothing) Then
                 InDragOver = False

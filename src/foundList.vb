@@ -407,7 +407,8 @@ Public Class foundList
         ' Any error in this handler is skipped, and execution continues with the next statement.
         On Error Resume Next
 
-        If e.Button = System.Windows.Forms.MouseButtons.Right Then
+        ' With no row selected, a right-click does nothing.
+        If e.Button = System.Windows.Forms.MouseButtons.Right And lvwFoundVerses.SelectedItems.Count > 0 Then
 
             nSelectedItemIndex = lvwFoundVerses.SelectedItems.Item(0).Index
             bBookName = lvwFoundVerses.SelectedItems.Item(0).Text

@@ -36,6 +36,8 @@ Public Class BookMarkTests
                 Fill(bm, "", "創 世 紀", "1", "1")
                 Assert.Equal("加 入 書 簽", Answer(Sub() bm.btnAddSite.PerformClick()))
                 Assert.Equal(1, bm.lvwBookMarks.Items.Count)
+                Raise(bm.lvwBookMarks, "OnClick", EventArgs.Empty)
+                Assert.Equal("創 世 紀", bm.txtBookID.Text)
                 bm.lvwBookMarks.Items(0).Selected = True
                 Raise(bm.lvwBookMarks, "OnClick", EventArgs.Empty)
                 Assert.Equal("神 愛 世 人", bm.txtDesc.Text)

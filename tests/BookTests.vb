@@ -40,6 +40,21 @@ Public Class BookTests
     End Sub
 
     <Fact>
+    Public Sub ChapterRangeEndsAtTheChaptersLastVerse()
+        Run(Sub()
+                Dim b = Start(0, "1001")
+                For Each lastVerse In {"9025044", "10003039", "13004043", "13016043", "13022019", "14030027", "16012047", "18003026", "19049020", "19063011", "19076012", "19116019",
+                                       "20023035", "20026028", "21007029", "24034022", "24043013", "26016063", "26018032", "26039029", "43007053", "51002023"}
+                    ' The book as its button left it, and Enter in the chapter box.
+                    strBookNr = Left(lastVerse, Len(lastVerse) - 6)
+                    b.ChapterNr.Text = CInt(Mid(lastVerse, Len(lastVerse) - 5, 3))
+                    PressEnter(b.ChapterNr)
+                    Assert.Equal(lastVerse, inVerseIDmax)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ChapterEnterAndFirstPreviousNextLastStayInTheBook()
         Run(Sub()
                 Dim b = Start(0, "1001")

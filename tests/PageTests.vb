@@ -78,10 +78,32 @@ Public Class PageTests
         Run(Sub()
                 Dim b = Start(0, "1001")
                 UseDatabaseCopy()
-                Call New DBTier().VersesAddItem(66001001, "甲、乙。", "jia3 yi3 . ")
+                Call New DBTier().VersesAddItem(66001001, "甲、乙、丙、丁。", "jia3 yi3 bing3 ding1 . ")
                 b.ChapterNr.Text = "1"
                 b.TSButton66.PerformClick()
-                Assert.Equal({"3jia - 3yi - | 甲、乙。"}, Tables(Page("melsarex.net")))
+                Assert.Equal({"3jia - 3yi - 3bing - 1ding - | 甲、乙、丙、丁。"}, Tables(Page("melsarex.net")))
+                b.tsbOnOffCW.PerformClick()
+                Assert.Equal({"3jia 5, 3yi 5, 3bing 5, 1ding 5. | "}, Tables(Page("melsarex.net")))
+                ' Jude 1:25 has 59 characters: three rows, each a table that is closed.
+                b.TSButton65.PerformClick()
+                Assert.Equal(3, Regex.Matches(Page("melsarex.net"), "</table>").Count)
+                Assert.Equal(3, Regex.Matches(Page("melsarex.net"), "<table").Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AChapterThatCannotBeReadRaisesItsErrorInEveryView()
+        Run(Sub()
+                Dim b = Start(0, "1001")
+                UseDatabaseCopy()
+                ' Fewer pinyin tokens than characters.
+                Call New DBTier().VersesAddItem(66001001, "甲乙。", "jia3 . ")
+                b.ChapterNr.Text = "1"
+                Assert.ThrowsAny(Of Exception)(Sub() b.TSButton66.PerformClick())
+                Assert.ThrowsAny(Of Exception)(Sub() b.tsbOnOffCW.PerformClick())
+                connectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Folder, "missing", "pyBible.mdb")
+                Assert.ThrowsAny(Of Exception)(Sub() b.tsbOnOffCW.PerformClick())
+                Assert.ThrowsAny(Of Exception)(Sub() b.tsbOnOffPY.PerformClick())
             End Sub)
     End Sub
 End Class

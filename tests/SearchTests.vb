@@ -36,6 +36,8 @@ Public Class SearchTests
                 Dim b = Start(0, "1001")
                 Search(b, "", "sheng")
                 Dim found = Forms.foundList.lvwFoundVerses
+                Raise(found, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                Assert.False(Forms.BookMarks.Visible)
                 found.Items(2).Selected = True
                 Raise(found, "OnDoubleClick", EventArgs.Empty)
                 Assert.Equal("約 翰 福 音", b.lblBook.Text)

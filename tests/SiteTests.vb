@@ -27,6 +27,8 @@ Public Class SiteTests
                 Dim st = OpenSites(Start(0, "1001"))
                 st.txtWebSite.Text = "主 頁"
                 Assert.Equal("加 入 網 站", Answer(Sub() st.btnAddSite.PerformClick()))
+                Raise(st.lvwWebSites, "OnClick", EventArgs.Empty)
+                Assert.Equal("主 頁", st.txtWebSite.Text)
                 st.lvwWebSites.Items(1).Selected = True
                 Raise(st.lvwWebSites, "OnClick", EventArgs.Empty)
                 Assert.Equal("http://publisher.example/ChoiceLinks/index.htm", st.txtURL.Text)

@@ -21,16 +21,21 @@ Public Class StartTests
                 b.ChapterNr.Text = "4"
                 b.TSButton8.PerformClick()
                 b.btnCFont.PerformClick()
+                ' The bookmark's traditional book name fits no simplified button: only its chapter is taken.
+                xmlBMPath = CopyOf("BookMarks.xml")
+                b.tsbManageBM.PerformClick()
+                Forms.BookMarks.lvwBookMarks.Items(0).Selected = True
+                Raise(Forms.BookMarks.lvwBookMarks, "OnDoubleClick", EventArgs.Empty)
                 b.Close()
                 Dim saved As New Xml.XmlDocument()
                 saved.Load(Path.Combine(Folder, "LastStudy.xml"))
                 Assert.Equal("1", saved.SelectSingleNode("/InitParams/Param/isSimplifiedC").InnerText)
-                Assert.Equal("8004", saved.SelectSingleNode("/InitParams/Param/LastStudy").InnerText)
+                Assert.Equal("8003", saved.SelectSingleNode("/InitParams/Param/LastStudy").InnerText)
 
                 cfontSimpFlag = 0
                 Forms.Browser.Show()
                 Assert.Equal("路 得 记", Forms.Browser.lblBook.Text)
-                Assert.Equal("4", Forms.Browser.ChapterNr.Text)
+                Assert.Equal("3", Forms.Browser.ChapterNr.Text)
                 Assert.Equal("繁 體", Forms.Browser.btnCFont.Text)
             End Sub)
     End Sub

@@ -20,6 +20,17 @@ Namespace Global.System.Data.OleDb
         Public Property ParameterName As String
         Public Property OleDbType As OleDbType
         Public Property Value As Object
+
+        ' As OleDb does, a parameter whose type is set sends its value converted to that type; a
+        ' value that does not convert makes the command throw.
+        Friend Function TypedValue() As Object
+            Select Case OleDbType
+                Case OleDbType.Integer : Return Convert.ToInt32(Value)
+                Case OleDbType.Double : Return Convert.ToDouble(Value)
+                Case OleDbType.VarChar : Return Convert.ToString(Value)
+            End Select
+            Return Value
+        End Function
     End Class
 
     Public Class OleDbParameterCollection
@@ -89,7 +100,7 @@ Namespace Global.System.Data.OleDb
             End If
             Dim command As New SqliteCommand(sql, Connection.Sqlite)
             For i As Integer = 0 To Parameters.Items.Count - 1
-                command.Parameters.AddWithValue("@p" & (i + 1), Parameters.Items(i).Value)
+                command.Parameters.AddWithValue("@p" & (i + 1), Parameters.Items(i).TypedValue())
             Next
             Return command
         End Function
