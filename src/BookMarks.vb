@@ -45,88 +45,90 @@ Partial Public Class BookMarks
 
         ' A missing or malformed file throws out of Load. Nothing here catches it.
         Dim xmlIN As New XmlTextReader(xmlBMPath)
-        ' With no resolver, DTDs and external entities referenced by the file are not fetched.
-        xmlIN.XmlResolver = Nothing
+        Try
+            ' With no resolver, DTDs and external entities referenced by the file are not fetched.
+            xmlIN.XmlResolver = Nothing
 
-        ' Positions on the root element, so the loop below starts inside BookMarks.
-        xmlIN.MoveToContent()
+            ' Positions on the root element, so the loop below starts inside BookMarks.
+            xmlIN.MoveToContent()
 
-        Dim tag As String = ""
-        Dim flgItem As Boolean = True
-        Dim itmBM As ListViewItem = Nothing
+            Dim tag As String = ""
+            Dim flgItem As Boolean = True
+            Dim itmBM As ListViewItem = Nothing
 
-        lvwBookMarks.View = View.Details
+            lvwBookMarks.View = View.Details
 
-        ' Add four columns to the ListView
+            ' Add four columns to the ListView
 
-        If cfontSimpFlag = 1 Then
-            lvwBookMarks.Columns.Add("书 签 标 题", 170, HorizontalAlignment.Center)
-            lvwBookMarks.Columns.Add("书 卷", 120, HorizontalAlignment.Center)
-            lvwBookMarks.Columns.Add("章 数", 50, HorizontalAlignment.Center)
-            lvwBookMarks.Columns.Add("节 数", 100, HorizontalAlignment.Center)
+            If cfontSimpFlag = 1 Then
+                lvwBookMarks.Columns.Add("书 签 标 题", 170, HorizontalAlignment.Center)
+                lvwBookMarks.Columns.Add("书 卷", 120, HorizontalAlignment.Center)
+                lvwBookMarks.Columns.Add("章 数", 50, HorizontalAlignment.Center)
+                lvwBookMarks.Columns.Add("节 数", 100, HorizontalAlignment.Center)
 
-        Else
-            lvwBookMarks.Columns.Add("書 簽 標 題", 170, HorizontalAlignment.Center)
-            lvwBookMarks.Columns.Add("書 卷", 120, HorizontalAlignment.Center)
-            lvwBookMarks.Columns.Add("章 數", 50, HorizontalAlignment.Center)
-            lvwBookMarks.Columns.Add("節 數", 100, HorizontalAlignment.Center)
-        End If
-
-        Do While xmlIN.Read()
-
-            If flgItem = True Then
-                itmBM = New ListViewItem
-                flgItem = False
+            Else
+                lvwBookMarks.Columns.Add("書 簽 標 題", 170, HorizontalAlignment.Center)
+                lvwBookMarks.Columns.Add("書 卷", 120, HorizontalAlignment.Center)
+                lvwBookMarks.Columns.Add("章 數", 50, HorizontalAlignment.Center)
+                lvwBookMarks.Columns.Add("節 數", 100, HorizontalAlignment.Center)
             End If
 
-            Select Case xmlIN.NodeType
+            Do While xmlIN.Read()
 
-                Case XmlNodeType.Element
-                    tag = xmlIN.Name
-                Case XmlNodeType.Text
-                    If tag = "Desc" Then
-                        ' The count goes up once per Desc text, not once per row added.
-                        cntBookMark = cntBookMark + 1
-                        itmBM.Text = xmlIN.Value
-                        sDesc = xmlIN.Value
-                    End If
-                    If tag = "BookID" Then
-                        sBookNr = xmlIN.Value
-                        flgItem = True
-                    End If
-                    If tag = "ChapID" Then
-                        sChapNr = xmlIN.Value
-                        flgItem = True
-                    End If
-                    ' A row is built only here, from the latest Desc, BookID and ChapID values. A
-                    ' BookMark with no VerseID adds no row. An empty element has no Text node, so
-                    ' its value carries over from the bookmark before it.
-                    If tag = "VerseID" Then
-                        Dim lsVerse As New ListViewItem(sDesc)
+                If flgItem = True Then
+                    itmBM = New ListViewItem
+                    flgItem = False
+                End If
 
-                        Dim lsBook = New ListViewItem.ListViewSubItem(lsVerse, sBookNr)
+                Select Case xmlIN.NodeType
 
-                        Dim lsChap = New ListViewItem.ListViewSubItem(lsVerse, sChapNr)
+                    Case XmlNodeType.Element
+                        tag = xmlIN.Name
+                    Case XmlNodeType.Text
+                        If tag = "Desc" Then
+                            ' The count goes up once per Desc text, not once per row added.
+                            cntBookMark = cntBookMark + 1
+                            itmBM.Text = xmlIN.Value
+                            sDesc = xmlIN.Value
+                        End If
+                        If tag = "BookID" Then
+                            sBookNr = xmlIN.Value
+                            flgItem = True
+                        End If
+                        If tag = "ChapID" Then
+                            sChapNr = xmlIN.Value
+                            flgItem = True
+                        End If
+                        ' A row is built only here, from the latest Desc, BookID and ChapID values. A
+                        ' BookMark with no VerseID adds no row. An empty element has no Text node, so
+                        ' its value carries over from the bookmark before it.
+                        If tag = "VerseID" Then
+                            Dim lsVerse As New ListViewItem(sDesc)
 
-                        sVerseNr = xmlIN.Value
+                            Dim lsBook = New ListViewItem.ListViewSubItem(lsVerse, sBookNr)
 
-                        Dim lsVerseNr = New ListViewItem.ListViewSubItem(lsVerse, sVerseNr)
+                            Dim lsChap = New ListViewItem.ListViewSubItem(lsVerse, sChapNr)
 
-                        ' Dropping is enabled only after at least one row has been read, so a list
-                        ' loaded empty does not accept drops.
-                        lvwBookMarks.AllowDrop = True
+                            sVerseNr = xmlIN.Value
 
-                        lsVerse.SubItems.Add(lsBook)
-                        lsVerse.SubItems.Add(lsChap)
-                        lsVerse.SubItems.Add(lsVerseNr)
-                        lvwBookMarks.Items.Add(lsVerse)
-                        flgItem = True
-                    End If
+                            Dim lsVerseNr = New ListViewItem.ListViewSubItem(lsVerse, sVerseNr)
 
-            End Select
-        Loop
+                            ' Dropping is enabled only after at least one row has been read, so a list
+                            ' loaded empty does not accept drops.
+                            lvwBookMarks.AllowDrop = True
 
-        xmlIN.Close()
+                            lsVerse.SubItems.Add(lsBook)
+                            lsVerse.SubItems.Add(lsChap)
+                            lsVerse.SubItems.Add(lsVerseNr)
+                            lvwBookMarks.Items.Add(lsVerse)
+                            flgItem = True
+                        End If
+
+                End Select
+            Loop
+        Finally
+            xmlIN.Close()
+        End Try
 
         sBookName = strBookNr
         ' CInt normalises the chapter text, so "03" becomes "3". Non-numeric text throws.

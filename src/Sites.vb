@@ -28,58 +28,60 @@ Public Class Sites
         ' Text node that follows is assigned by it. Each record needs Name before URL, the same
         ' order saveXML writes.
         Dim xr As New XmlTextReader(DBTier.xmlPath)
-        xr.MoveToContent()
+        Try
+            xr.MoveToContent()
 
-        Dim fieldName As String = ""
-        Dim newRec As Boolean = True
-        Dim lvi As ListViewItem = Nothing
+            Dim fieldName As String = ""
+            Dim newRec As Boolean = True
+            Dim lvi As ListViewItem = Nothing
 
-        If DBTier.cfontSimpFlag = 1 Then
-            ' Columns are appended, so this relies on LoadList running once per form instance.
-            lvwWebSites.Columns.Add("网 站 名 称", 160, HorizontalAlignment.Center)
-            lvwWebSites.Columns.Add("网 址", 280, HorizontalAlignment.Center)
-        Else
-            lvwWebSites.Columns.Add("網 站 名 稱", 160, HorizontalAlignment.Center)
-            lvwWebSites.Columns.Add("網 址", 280, HorizontalAlignment.Center)
-        End If
-
-        Do While xr.Read
-            If newRec Then
-                lvi = New ListViewItem
-                newRec = False
+            If DBTier.cfontSimpFlag = 1 Then
+                ' Columns are appended, so this relies on LoadList running once per form instance.
+                lvwWebSites.Columns.Add("网 站 名 称", 160, HorizontalAlignment.Center)
+                lvwWebSites.Columns.Add("网 址", 280, HorizontalAlignment.Center)
+            Else
+                lvwWebSites.Columns.Add("網 站 名 稱", 160, HorizontalAlignment.Center)
+                lvwWebSites.Columns.Add("網 址", 280, HorizontalAlignment.Center)
             End If
 
-            Select Case xr.NodeType
-                Case XmlNodeType.Element
-                    fieldName = xr.Name
+            Do While xr.Read
+                If newRec Then
+                    lvi = New ListViewItem
+                    newRec = False
+                End If
 
-                Case XmlNodeType.Text
-                    If fieldName = "Name" Then
-                        ' Counted when Name is read, but the item is added only when its URL
-                        ' arrives, so a Name without a URL raises the count without adding a row.
-                        ' An empty element has no Text node and is skipped.
-                        cntSites += 1
-                        lvi.Text = xr.Value
-                    End If
+                Select Case xr.NodeType
+                    Case XmlNodeType.Element
+                        fieldName = xr.Name
 
-                    If fieldName = "URL" Then
-                        ' Dropping is enabled only once at least one record has loaded, so a list
-                        ' loaded empty never accepts drops.
-                        lvwWebSites.AllowDrop = True
-                        lvi.SubItems.Add(xr.Value)
-                        lvwWebSites.Items.Add(lvi)
-                        newRec = True
-                    End If
-            End Select
-        Loop
+                    Case XmlNodeType.Text
+                        If fieldName = "Name" Then
+                            ' Counted when Name is read, but the item is added only when its URL
+                            ' arrives, so a Name without a URL raises the count without adding a row.
+                            ' An empty element has no Text node and is skipped.
+                            cntSites += 1
+                            lvi.Text = xr.Value
+                        End If
 
-        If DBTier.cfontSimpFlag = 1 Then
-            Me.Text = "网 站 管 理 （共 " & cntSites & " 个）"
-        Else
-            Me.Text = "網 站 管 理 （共 " & cntSites & " 個）"
-        End If
+                        If fieldName = "URL" Then
+                            ' Dropping is enabled only once at least one record has loaded, so a list
+                            ' loaded empty never accepts drops.
+                            lvwWebSites.AllowDrop = True
+                            lvi.SubItems.Add(xr.Value)
+                            lvwWebSites.Items.Add(lvi)
+                            newRec = True
+                        End If
+                End Select
+            Loop
 
-        xr.Close()
+            If DBTier.cfontSimpFlag = 1 Then
+                Me.Text = "网 站 管 理 （共 " & cntSites & " 个）"
+            Else
+                Me.Text = "網 站 管 理 （共 " & cntSites & " 個）"
+            End If
+        Finally
+            xr.Close()
+        End Try
 
     End Sub
 
