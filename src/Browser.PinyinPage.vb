@@ -6,29 +6,29 @@ Partial Public Class Browser
     ''' <summary>
     ''' Writes one HTML page for every verse from minVerseID to maxVerseID, in VerseID order, and
     ''' shows it in WebBrowser1. Each verse gets a pinyin row (a tone image over the toneless
-    ''' syllable) above a row of Chinese characters. Rows wrap every intLen characters, and verses
-    ''' are numbered from 1 in the order they are read.
+    ''' syllable) above a row of Chinese characters. Rows wrap every charsPerRow characters, and
+    ''' verses are numbered from 1 in the order they are read.
     ''' </summary>
     Private Sub showHtm( _
                     ByVal minVerseID As String, _
                     ByVal maxVerseID As String _
                         )
-        Dim strCommand As String
-        Dim iUnique As UInt32
+        Dim firstCharCode As String
+        Dim charCode As UInt32
         Dim oleCommand As New OleDbCommand
         Dim intj As Integer
         Dim intr As Integer
         Dim n As Integer
         Dim p As Integer
-        Dim punc As String
+        Dim enumComma As String
         Dim cn As OleDbConnection
-        Dim intLen As Integer
+        Dim charsPerRow As Integer
         Dim cmd As OleDbCommand
         Dim dr As OleDbDataReader
-        Dim sStrings() As Integer
+        Dim mismatchedVerses() As Integer
         Dim allHtmlPath As String
         Dim icount As Integer
-        Dim pyClose As String
+        Dim fontEnd As String
         Dim tableHtml1 As String
         Dim headHtml2 As String
         Dim headHtml4 As String
@@ -45,36 +45,36 @@ Partial Public Class Browser
         prmMax = New OleDbParameter
         Dim nQuotationStart As Integer
         Dim nQuotationEnd As Integer
-        Dim iPuctuations() As Integer
+        Dim spacePos() As Integer
         Dim puncMarks() As Integer
-        Dim strPuctuations() As String
-        Dim punctuations() As String
-        Dim Total As Integer
-        Dim intCNLen As Integer
-        Dim strJP As String
+        Dim syllables() As String
+        Dim verseChars() As String
+        Dim syllableCount As Integer
+        Dim charCount As Integer
+        Dim asciiMark As String
         Dim strCN As String
-        Dim strEN As String
-        Dim bodyClose As String
-        Dim mostClose As String
-        Dim mostHeader As String
+        Dim versePinyin As String
+        Dim tableEnd As String
+        Dim tdEnd As String
+        Dim tdStart As String
         Dim tableHtml3 As String
         Dim tableHtml4 As String
         Dim tableHtml6 As String
         Dim tableHtml5 As String
         Dim strPY As String
-        Dim strTotal As String
-        Dim punctuation() As String
+        Dim lineText As String
+        Dim tones() As String
         Dim tableHtml8 As String
         Dim tableHtml7 As String
-        Dim mostHeader2 As String
+        Dim chineseFont As String
         Dim tableHtml2 As String
-        Dim fc3 As Encoding = Encoding.Unicode
+        Dim utf16 As Encoding = Encoding.Unicode
         ' A runtime error, such as a verse with fewer pinyin tokens than characters, ends the
         ' method and reaches the caller instead of writing wrong cells.
         Dim spacestr As String = " "
         Dim headHtml3 As String
         Dim intq As Integer = 0
-        Dim curaVerseID As String = 0
+        Dim verseNr As String = 0
         Dim bytesHtml1 As Byte()
         Dim bytesHtml2 As Byte()
         Dim bytesHtml3 As Byte()
@@ -108,16 +108,16 @@ Partial Public Class Browser
         tableHtml6 = "<td><font size=2><br>"
         tableHtml7 = "</tr>"
         tableHtml8 = "<tr align=""center"" class='wd'>"
-        mostHeader2 = "<font size=3 face=""MingLiU"">"
-        pyClose = "</font>"
-        bodyClose = "</table>"
-        mostHeader = "<td>"
-        mostClose = "</td>"
+        chineseFont = "<font size=3 face=""MingLiU"">"
+        fontEnd = "</font>"
+        tableEnd = "</table>"
+        tdStart = "<td>"
+        tdEnd = "</td>"
         headHtml4 = "</head>"
         headHtml5 = "</html>"
-        ' Characters per row. The first row of a long verse holds intLen - 1 items and every later
-        ' row holds intLen.
-        intLen = 30
+        ' Characters per row. The first row of a long verse holds charsPerRow - 1 items and every
+        ' later row holds charsPerRow.
+        charsPerRow = 30
 
         ' The file uses a fixed name, so each call overwrites the page from the previous call.
         allHtmlPath = tempPathString & "melsarex.net"
@@ -134,147 +134,147 @@ Partial Public Class Browser
         PrintLine(1, headHtml3)
         While dr.Read
             n = 0
-            Total = 0
-            strEN = dr.GetString((2))
+            syllableCount = 0
+            versePinyin = dr.GetString((2))
             ' Splits the pinyin into 1-based tokens at each space. Index 0 is a sentinel position
             ' of 0, so the first token also starts at previous space + 1. For "shen2 chuang4 ",
             ' spaces fall at 6 and 14, giving Mid(1,5) = "shen2" and Mid(7,7) = "chuang4". Text
             ' after the last space never becomes a token.
-            ReDim Preserve iPuctuations(0)
-            iPuctuations(0) = 0
-            ReDim Preserve strPuctuations(0)
-            strPuctuations(0) = ""
+            ReDim Preserve spacePos(0)
+            spacePos(0) = 0
+            ReDim Preserve syllables(0)
+            syllables(0) = ""
             n = n + 1
-            ReDim Preserve iPuctuations(n)
-            iPuctuations(n) = InStr(1, strEN, spacestr, vbTextCompare)
-            If iPuctuations(n) > 0 Then
-                ReDim Preserve strPuctuations(n)
-                strPuctuations(n) = Mid(strEN, iPuctuations(n - 1) + 1, iPuctuations(n) - iPuctuations(n - 1) - 1)
+            ReDim Preserve spacePos(n)
+            spacePos(n) = InStr(1, versePinyin, spacestr, vbTextCompare)
+            If spacePos(n) > 0 Then
+                ReDim Preserve syllables(n)
+                syllables(n) = Mid(versePinyin, spacePos(n - 1) + 1, spacePos(n) - spacePos(n - 1) - 1)
             End If
-            While iPuctuations(n) > 0
+            While spacePos(n) > 0
                 n = n + 1
-                ReDim Preserve iPuctuations(n)
-                iPuctuations(n) = InStr(iPuctuations(n - 1) + 1, strEN, spacestr, vbTextCompare)
-                If iPuctuations(n) > 0 Then
-                    ReDim Preserve strPuctuations(n)
-                    strPuctuations(n) = Mid(strEN, iPuctuations(n - 1) + 1, iPuctuations(n) - iPuctuations(n - 1) - 1)
-                    If strPuctuations(n) <> "" Then
-                        Total = Total + 1
+                ReDim Preserve spacePos(n)
+                spacePos(n) = InStr(spacePos(n - 1) + 1, versePinyin, spacestr, vbTextCompare)
+                If spacePos(n) > 0 Then
+                    ReDim Preserve syllables(n)
+                    syllables(n) = Mid(versePinyin, spacePos(n - 1) + 1, spacePos(n) - spacePos(n - 1) - 1)
+                    If syllables(n) <> "" Then
+                        syllableCount = syllableCount + 1
                     End If
                 End If
             End While
             strCN = dr.GetString((1))
             ReDim Preserve puncMarks(0)
             puncMarks(0) = 0
-            ReDim Preserve punctuations(0)
-            punctuations(0) = ""
+            ReDim Preserve verseChars(0)
+            verseChars(0) = ""
             ' Characters are stored 1-based so that character i lines up with pinyin token i.
-            intCNLen = Len(strCN)
-            For inti = 1 To intCNLen
-                ReDim Preserve punctuations(inti)
-                punctuations(inti) = strCN.Chars(inti - 1)
+            charCount = Len(strCN)
+            For inti = 1 To charCount
+                ReDim Preserve verseChars(inti)
+                verseChars(inti) = strCN.Chars(inti - 1)
             Next
-            punc = "、"
+            enumComma = "、"
             ' When a "、" has no "," or "." token at its position, a "," is inserted there and the
             ' later tokens shift right by one, which keeps the tokens aligned with the characters.
-            For inti = 1 To intCNLen
-                If punctuations(inti) = punc Then
-                    If strPuctuations(inti) = "," Then
+            For inti = 1 To charCount
+                If verseChars(inti) = enumComma Then
+                    If syllables(inti) = "," Then
 
-                    ElseIf strPuctuations(inti) = "." Then
+                    ElseIf syllables(inti) = "." Then
                         Continue For
                     Else
                         n = n + 1
-                        ReDim Preserve strPuctuations(n)
-                        Total = n
+                        ReDim Preserve syllables(n)
+                        syllableCount = n
                         For intj = n To inti + 1 Step -1
-                            strPuctuations(intj) = strPuctuations(intj - 1)
+                            syllables(intj) = syllables(intj - 1)
                         Next
-                        strPuctuations(inti) = ","
+                        syllables(inti) = ","
                     End If
                 End If
             Next
             ' Drops up to three trailing tokens that are empty or a bare line feed (Chr(10)) from
             ' the count.
-            Total = UBound(strPuctuations)
-            For intj = Total To Total - 2 Step -1
-                If strPuctuations(Total) = "" Or strPuctuations(Total) = Chr(10) Then
-                    Total = Total - 1
+            syllableCount = UBound(syllables)
+            For intj = syllableCount To syllableCount - 2 Step -1
+                If syllables(syllableCount) = "" Or syllables(syllableCount) = Chr(10) Then
+                    syllableCount = syllableCount - 1
                 End If
             Next
             ' At the first bracket or punctuation mark whose aligned token lacks the matching
-            ' ASCII mark, the number this verse is about to receive (curaVerseID + 1) goes into
-            ' sStrings and checking stops for this verse. intr is never reset, so sStrings
-            ' collects entries across all verses.
-            For p = 1 To intCNLen
-                If punctuations(p) = "〔" Then
-                    strJP = "("
-                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+            ' ASCII mark, the number this verse is about to receive (verseNr + 1) goes into
+            ' mismatchedVerses and checking stops for this verse. intr is never reset, so
+            ' mismatchedVerses collects entries across all verses.
+            For p = 1 To charCount
+                If verseChars(p) = "〔" Then
+                    asciiMark = "("
+                    nQuotationStart = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 Then
-                        intNrcd = Len(strPuctuations(p))
+                        intNrcd = Len(syllables(p))
                         intr = intr + 1
-                        ReDim Preserve sStrings(intr)
-                        sStrings(intr) = curaVerseID + 1
+                        ReDim Preserve mismatchedVerses(intr)
+                        mismatchedVerses(intr) = verseNr + 1
                         Exit For
                     End If
-                ElseIf punctuations(p) = "〕" Then
-                    strJP = ")"
-                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                ElseIf verseChars(p) = "〕" Then
+                    asciiMark = ")"
+                    nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationEnd = 0 Then
-                        intNrcd = Len(strPuctuations(p))
+                        intNrcd = Len(syllables(p))
                         intr = intr + 1
-                        ReDim Preserve sStrings(intr)
-                        sStrings(intr) = curaVerseID + 1
+                        ReDim Preserve mismatchedVerses(intr)
+                        mismatchedVerses(intr) = verseNr + 1
                         Exit For
                     End If
-                ElseIf punctuations(p) = "、" Then
-                    strJP = ","
-                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
-                    strJP = "."
-                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                ElseIf verseChars(p) = "、" Then
+                    asciiMark = ","
+                    nQuotationStart = InStr(1, syllables(p), asciiMark, vbTextCompare)
+                    asciiMark = "."
+                    nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 And nQuotationEnd = 0 Then
-                        intNrcd = Len(strPuctuations(p))
+                        intNrcd = Len(syllables(p))
                         intr = intr + 1
-                        ReDim Preserve sStrings(intr)
-                        sStrings(intr) = curaVerseID + 1
+                        ReDim Preserve mismatchedVerses(intr)
+                        mismatchedVerses(intr) = verseNr + 1
                         Exit For
                     End If
-                ElseIf punctuations(p) = "。" Then
-                    strJP = ","
-                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
-                    strJP = "."
-                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                ElseIf verseChars(p) = "。" Then
+                    asciiMark = ","
+                    nQuotationStart = InStr(1, syllables(p), asciiMark, vbTextCompare)
+                    asciiMark = "."
+                    nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 And nQuotationEnd = 0 Then
-                        intNrcd = Len(strPuctuations(p))
+                        intNrcd = Len(syllables(p))
                         intr = intr + 1
-                        ReDim Preserve sStrings(intr)
-                        sStrings(intr) = curaVerseID + 1
+                        ReDim Preserve mismatchedVerses(intr)
+                        mismatchedVerses(intr) = verseNr + 1
                         Exit For
                     End If
-                ElseIf punctuations(p) = "‧" Then
-                    strJP = ","
-                    nQuotationStart = InStr(1, strPuctuations(p), strJP, vbTextCompare)
-                    strJP = "."
-                    nQuotationEnd = InStr(1, strPuctuations(p), strJP, vbTextCompare)
+                ElseIf verseChars(p) = "‧" Then
+                    asciiMark = ","
+                    nQuotationStart = InStr(1, syllables(p), asciiMark, vbTextCompare)
+                    asciiMark = "."
+                    nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 And nQuotationEnd = 0 Then
-                        intNrcd = Len(strPuctuations(p))
+                        intNrcd = Len(syllables(p))
                         intr = intr + 1
-                        ReDim Preserve sStrings(intr)
-                        sStrings(intr) = curaVerseID + 1
+                        ReDim Preserve mismatchedVerses(intr)
+                        mismatchedVerses(intr) = verseNr + 1
                         Exit For
                     End If
                 End If
             Next
-            strTotal = ""
+            lineText = ""
             ' Adds tokens until the running Tahoma 9 width passes 744 pixels, and leaves i2 at the
             ' last token that fits.
-            For i2 = 1 To Total
-                strTotal = strTotal & strPuctuations(i2) & " "
+            For i2 = 1 To syllableCount
+                lineText = lineText & syllables(i2) & " "
                 Dim grfx As Graphics = Me.CreateGraphics()
                 Dim fTotalSize As SizeF = New SizeF()
                 Dim fontTest As Font
                 fontTest = New Font("Tahoma", 9)
-                fTotalSize = grfx.MeasureString(strTotal, fontTest)
+                fTotalSize = grfx.MeasureString(lineText, fontTest)
                 fontTest.Dispose()
                 grfx.Dispose()
                 'Check to see if it meets the condition
@@ -288,36 +288,36 @@ Partial Public Class Browser
             ' This blank 30-wide cell sits above the verse-number cell of the character row, so
             ' the pinyin cells line up over their characters.
             PrintLine(1, tableHtml2)
-            Dim ivi As Integer
-            ' Number of full intLen rows. For example, 75 characters / 30 gives 2.
-            ivi = Int(intCNLen / intLen)
+            Dim fullRows As Integer
+            ' Number of full charsPerRow rows. For example, 75 characters / 30 gives 2.
+            fullRows = Int(charCount / charsPerRow)
 
-            If intCNLen < intLen Then
-                For inti = 1 To intCNLen
+            If charCount < charsPerRow Then
+                For inti = 1 To charCount
                     ' A token whose first character code is 97 ("a") or higher is treated as a
                     ' syllable. Tokens such as "," or "." get an empty cell instead.
-                    strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
-                    If strCommand >= 97 Or strCommand >= 122 Then
-                        ReDim Preserve punctuation(inti)
+                    firstCharCode = Asc(Mid(syllables(inti), 1, 1))
+                    If firstCharCode >= 97 Or firstCharCode >= 122 Then
+                        ReDim Preserve tones(inti)
                         ' The last character of a syllable is its tone digit, which picks
                         ' "<digit>.gif". Without a digit, "5.gif" is used. The image path is
                         ' relative, so the GIFs must sit in the same folder as the page.
-                        punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
-                        If IsNumeric(punctuation(inti)) Then
-                            strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                        tones(inti) = Mid(syllables(inti), Len(syllables(inti)), 1)
+                        If IsNumeric(tones(inti)) Then
+                            strPY = tableHtml3 & tones(inti) & tableHtml4
                             PrintLine(1, strPY)
                         Else
                             strPY = tableHtml3 & "5" & tableHtml4
                             PrintLine(1, strPY)
                         End If
-                        If IsNumeric(punctuation(inti)) Then
+                        If IsNumeric(tones(inti)) Then
                             ' Removes the tone digit from the visible text. For example, "shen2"
                             ' shows as 2.gif over "shen".
-                            strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
-                            strPY = strPuctuations(inti) & tableHtml5
+                            syllables(inti) = Mid(syllables(inti), 1, Len(syllables(inti)) - 1)
+                            strPY = syllables(inti) & tableHtml5
                             PrintLine(1, strPY)
                         Else
-                            strPY = strPuctuations(inti) & tableHtml5
+                            strPY = syllables(inti) & tableHtml5
                             PrintLine(1, strPY)
                         End If
                     Else
@@ -330,41 +330,41 @@ Partial Public Class Browser
                 strPY = tableHtml8
                 PrintLine(1, strPY)
                 ' The verse number is a running count from 1, not the VerseID from the database.
-                curaVerseID = curaVerseID + 1
-                strPY = mostHeader & curaVerseID & mostClose
+                verseNr = verseNr + 1
+                strPY = tdStart & verseNr & tdEnd
                 PrintLine(1, strPY)
                 ' Encoding.Unicode is UTF-16 little-endian, so each character takes two bytes, low
                 ' byte first, and high * 256 + low gives the code unit. For example, 神 gives bytes
                 ' 5E 79, so 0x79 * 256 + 0x5E = 31070, written as "&#31070;". Writing numeric
                 ' references keeps the characters independent of the file's byte encoding.
-                bytesHtml1 = fc3.GetBytes(strCN)
+                bytesHtml1 = utf16.GetBytes(strCN)
 
-                For inti = 0 To (intCNLen * 2 - 1) Step 2
-                    iUnique = ((bytesHtml1(inti + 1) * 256) + bytesHtml1(inti))
-                    strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                For inti = 0 To (charCount * 2 - 1) Step 2
+                    charCode = ((bytesHtml1(inti + 1) * 256) + bytesHtml1(inti))
+                    strPY = tdStart & chineseFont & "&#" & charCode & ";" & fontEnd & tdEnd
                     PrintLine(1, strPY)
                 Next
             Else
                 ' The first row covers tokens 1 to 29 and byte offsets 0 to 57, which are the same
                 ' characters 1 to 29.
-                For inti = 1 To intLen - 1
-                    strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
-                    If strCommand >= 97 Or strCommand >= 122 Then
-                        ReDim Preserve punctuation(inti)
-                        punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
-                        If IsNumeric(punctuation(inti)) Then
-                            strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                For inti = 1 To charsPerRow - 1
+                    firstCharCode = Asc(Mid(syllables(inti), 1, 1))
+                    If firstCharCode >= 97 Or firstCharCode >= 122 Then
+                        ReDim Preserve tones(inti)
+                        tones(inti) = Mid(syllables(inti), Len(syllables(inti)), 1)
+                        If IsNumeric(tones(inti)) Then
+                            strPY = tableHtml3 & tones(inti) & tableHtml4
                             PrintLine(1, strPY)
                         Else
                             strPY = tableHtml3 & "5" & tableHtml4
                             PrintLine(1, strPY)
                         End If
-                        If IsNumeric(punctuation(inti)) Then
-                            strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
-                            strPY = strPuctuations(inti) & tableHtml5
+                        If IsNumeric(tones(inti)) Then
+                            syllables(inti) = Mid(syllables(inti), 1, Len(syllables(inti)) - 1)
+                            strPY = syllables(inti) & tableHtml5
                             PrintLine(1, strPY)
                         Else
-                            strPY = strPuctuations(inti) & tableHtml5
+                            strPY = syllables(inti) & tableHtml5
                             PrintLine(1, strPY)
                         End If
                     Else
@@ -376,42 +376,42 @@ Partial Public Class Browser
                 PrintLine(1, strPY)
                 strPY = tableHtml8
                 PrintLine(1, strPY)
-                curaVerseID = curaVerseID + 1
-                strPY = mostHeader & curaVerseID & mostClose
+                verseNr = verseNr + 1
+                strPY = tdStart & verseNr & tdEnd
                 PrintLine(1, strPY)
-                bytesHtml2 = fc3.GetBytes(strCN)
-                For inti = 0 To ((intLen - 1) * 2 - 1) Step 2
-                    iUnique = ((bytesHtml2(inti + 1) * 256) + bytesHtml2(inti))
-                    strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                bytesHtml2 = utf16.GetBytes(strCN)
+                For inti = 0 To ((charsPerRow - 1) * 2 - 1) Step 2
+                    charCode = ((bytesHtml2(inti + 1) * 256) + bytesHtml2(inti))
+                    strPY = tdStart & chineseFont & "&#" & charCode & ";" & fontEnd & tdEnd
                     PrintLine(1, strPY)
                 Next
                 PrintLine(1, tableHtml7)
-                PrintLine(1, bodyClose)
-                If ivi > 1 Then
-                    For intj = 1 To (ivi - 1)
+                PrintLine(1, tableEnd)
+                If fullRows > 1 Then
+                    For intj = 1 To (fullRows - 1)
                         PrintLine(1, tableHtml1)
                         PrintLine(1, tableHtml2)
-                        ' Row intj covers tokens intLen*intj to intLen*(intj+1) - 1. For intj = 1
-                        ' that is tokens 30 to 59 and byte offsets 58 to 116, which are characters
-                        ' 30 to 59.
-                        For inti = intLen * intj To (intLen * (intj + 1) - 1)
-                            strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
-                            If strCommand >= 97 Or strCommand >= 122 Then
-                                ReDim Preserve punctuation(inti)
-                                punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
-                                If IsNumeric(punctuation(inti)) Then
-                                    strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                        ' Row intj covers tokens charsPerRow*intj to charsPerRow*(intj+1) - 1. For
+                        ' intj = 1 that is tokens 30 to 59 and byte offsets 58 to 116, which are
+                        ' characters 30 to 59.
+                        For inti = charsPerRow * intj To (charsPerRow * (intj + 1) - 1)
+                            firstCharCode = Asc(Mid(syllables(inti), 1, 1))
+                            If firstCharCode >= 97 Or firstCharCode >= 122 Then
+                                ReDim Preserve tones(inti)
+                                tones(inti) = Mid(syllables(inti), Len(syllables(inti)), 1)
+                                If IsNumeric(tones(inti)) Then
+                                    strPY = tableHtml3 & tones(inti) & tableHtml4
                                     PrintLine(1, strPY)
                                 Else
                                     strPY = tableHtml3 & "5" & tableHtml4
                                     PrintLine(1, strPY)
                                 End If
-                                If IsNumeric(punctuation(inti)) Then
-                                    strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
-                                    strPY = strPuctuations(inti) & tableHtml5
+                                If IsNumeric(tones(inti)) Then
+                                    syllables(inti) = Mid(syllables(inti), 1, Len(syllables(inti)) - 1)
+                                    strPY = syllables(inti) & tableHtml5
                                     PrintLine(1, strPY)
                                 Else
-                                    strPY = strPuctuations(inti) & tableHtml5
+                                    strPY = syllables(inti) & tableHtml5
                                     PrintLine(1, strPY)
                                 End If
                             Else
@@ -424,40 +424,41 @@ Partial Public Class Browser
                         strPY = tableHtml8
                         PrintLine(1, strPY)
                         PrintLine(1, tableHtml2)
-                        bytesHtml4 = fc3.GetBytes(strCN)
-                        icount = (intLen * intj - 1) * 2
-                        jcount = ((intLen * intj - 1) * 2) + ((intLen * 2) - 1)
-                        For inti = (intLen * intj - 1) * 2 To ((intLen * intj - 1) * 2) + ((intLen * 2) - 1) Step 2
-                            iUnique = ((bytesHtml4(inti + 1) * 256) + bytesHtml4(inti))
-                            strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                        bytesHtml4 = utf16.GetBytes(strCN)
+                        icount = (charsPerRow * intj - 1) * 2
+                        jcount = ((charsPerRow * intj - 1) * 2) + ((charsPerRow * 2) - 1)
+                        For inti = (charsPerRow * intj - 1) * 2 To ((charsPerRow * intj - 1) * 2) + ((charsPerRow * 2) - 1) Step 2
+                            charCode = ((bytesHtml4(inti + 1) * 256) + bytesHtml4(inti))
+                            strPY = tdStart & chineseFont & "&#" & charCode & ";" & fontEnd & tdEnd
                             PrintLine(1, strPY)
                         Next
                         PrintLine(1, tableHtml7)
-                        PrintLine(1, bodyClose)
+                        PrintLine(1, tableEnd)
                     Next
                     PrintLine(1, tableHtml1)
-                    strPY = mostHeader & mostClose
+                    strPY = tdStart & tdEnd
                     PrintLine(1, strPY)
-                    ' The last, partial row runs from token intLen*ivi to the end. Its byte
-                    ' offsets start at (intLen*ivi - 1) * 2, which is the same character.
-                    For inti = (intLen * ivi) To intCNLen
-                        strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
-                        If strCommand >= 97 Or strCommand >= 122 Then
-                            ReDim Preserve punctuation(inti)
-                            punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
-                            If IsNumeric(punctuation(inti)) Then
-                                strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                    ' The last, partial row runs from token charsPerRow*fullRows to the end. Its
+                    ' byte offsets start at (charsPerRow*fullRows - 1) * 2, which is the same
+                    ' character.
+                    For inti = (charsPerRow * fullRows) To charCount
+                        firstCharCode = Asc(Mid(syllables(inti), 1, 1))
+                        If firstCharCode >= 97 Or firstCharCode >= 122 Then
+                            ReDim Preserve tones(inti)
+                            tones(inti) = Mid(syllables(inti), Len(syllables(inti)), 1)
+                            If IsNumeric(tones(inti)) Then
+                                strPY = tableHtml3 & tones(inti) & tableHtml4
                                 PrintLine(1, strPY)
                             Else
                                 strPY = tableHtml3 & "5" & tableHtml4
                                 PrintLine(1, strPY)
                             End If
-                            If IsNumeric(punctuation(inti)) Then
-                                strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
-                                strPY = strPuctuations(inti) & tableHtml5
+                            If IsNumeric(tones(inti)) Then
+                                syllables(inti) = Mid(syllables(inti), 1, Len(syllables(inti)) - 1)
+                                strPY = syllables(inti) & tableHtml5
                                 PrintLine(1, strPY)
                             Else
-                                strPY = strPuctuations(inti) & tableHtml5
+                                strPY = syllables(inti) & tableHtml5
                                 PrintLine(1, strPY)
                             End If
                         Else
@@ -470,37 +471,37 @@ Partial Public Class Browser
                     strPY = tableHtml8
                     PrintLine(1, strPY)
                     PrintLine(1, tableHtml2)
-                    bytesHtml3 = fc3.GetBytes(strCN)
-                    For inti = ((intLen * ivi - 1) * 2) To intCNLen * 2 - 1 Step 2
-                        iUnique = ((bytesHtml3(inti + 1) * 256) + bytesHtml3(inti))
-                        strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                    bytesHtml3 = utf16.GetBytes(strCN)
+                    For inti = ((charsPerRow * fullRows - 1) * 2) To charCount * 2 - 1 Step 2
+                        charCode = ((bytesHtml3(inti + 1) * 256) + bytesHtml3(inti))
+                        strPY = tdStart & chineseFont & "&#" & charCode & ";" & fontEnd & tdEnd
                         PrintLine(1, strPY)
                     Next
                 Else
-                    ivi = ivi
+                    fullRows = fullRows
                     PrintLine(1, tableHtml1)
-                    strPY = mostHeader & mostClose
+                    strPY = tdStart & tdEnd
                     PrintLine(1, strPY)
                     ' With exactly one full row (30 to 59 characters), everything after the first
                     ' row goes into this one remainder row, starting at character 30.
-                    For inti = intLen To intCNLen
-                        strCommand = Asc(Mid(strPuctuations(inti), 1, 1))
-                        If strCommand >= 97 Or strCommand >= 122 Then
-                            ReDim Preserve punctuation(inti)
-                            punctuation(inti) = Mid(strPuctuations(inti), Len(strPuctuations(inti)), 1)
-                            If IsNumeric(punctuation(inti)) Then
-                                strPY = tableHtml3 & punctuation(inti) & tableHtml4
+                    For inti = charsPerRow To charCount
+                        firstCharCode = Asc(Mid(syllables(inti), 1, 1))
+                        If firstCharCode >= 97 Or firstCharCode >= 122 Then
+                            ReDim Preserve tones(inti)
+                            tones(inti) = Mid(syllables(inti), Len(syllables(inti)), 1)
+                            If IsNumeric(tones(inti)) Then
+                                strPY = tableHtml3 & tones(inti) & tableHtml4
                                 PrintLine(1, strPY)
                             Else
                                 strPY = tableHtml3 & "5" & tableHtml4
                                 PrintLine(1, strPY)
                             End If
-                            If IsNumeric(punctuation(inti)) Then
-                                strPuctuations(inti) = Mid(strPuctuations(inti), 1, Len(strPuctuations(inti)) - 1)
-                                strPY = strPuctuations(inti) & tableHtml5
+                            If IsNumeric(tones(inti)) Then
+                                syllables(inti) = Mid(syllables(inti), 1, Len(syllables(inti)) - 1)
+                                strPY = syllables(inti) & tableHtml5
                                 PrintLine(1, strPY)
                             Else
-                                strPY = strPuctuations(inti) & tableHtml5
+                                strPY = syllables(inti) & tableHtml5
                                 PrintLine(1, strPY)
                             End If
                         Else
@@ -513,16 +514,16 @@ Partial Public Class Browser
                     strPY = tableHtml8
                     PrintLine(1, strPY)
                     PrintLine(1, tableHtml2)
-                    bytesHtml5 = fc3.GetBytes(strCN)
-                    For inti = (intLen - 1) * 2 To intCNLen * 2 - 1 Step 2
-                        iUnique = ((bytesHtml5(inti + 1) * 256) + bytesHtml5(inti))
-                        strPY = mostHeader & mostHeader2 & "&#" & iUnique & ";" & pyClose & mostClose
+                    bytesHtml5 = utf16.GetBytes(strCN)
+                    For inti = (charsPerRow - 1) * 2 To charCount * 2 - 1 Step 2
+                        charCode = ((bytesHtml5(inti + 1) * 256) + bytesHtml5(inti))
+                        strPY = tdStart & chineseFont & "&#" & charCode & ";" & fontEnd & tdEnd
                         PrintLine(1, strPY)
                     Next
                 End If
             End If
             PrintLine(1, tableHtml7)
-            PrintLine(1, bodyClose)
+            PrintLine(1, tableEnd)
             intq = intq + 1
         End While
         PrintLine(1, headHtml4)
