@@ -8,65 +8,55 @@ Partial Public Class Browser
     Private Sub showHtmNOpy(ByVal minVerseID As String, ByVal maxVerseID As String)
 
         Dim myCmd As New OleDb.OleDbCommand
-        Dim connString As String
         Dim myConnection As OleDb.OleDbConnection
-        Dim theCount As Integer
         Dim myReader As OleDb.OleDbDataReader
         Dim strSQL As String
-        Dim HtmlText, HtmlText1, HtmlText2 As String
-        Dim txtUniV, htmlChap As String
-        Dim i2, i, k As Integer
-        Dim lenTemp As Integer
+        Dim headMeta, bodyEnd, htmEnd As String
+        Dim verseRefs As String
+        Dim i As Integer
+        Dim charCount As Integer
         Dim myParameter1, myParameter2 As OleDb.OleDbParameter
-        Dim myParameter As New OleDb.OleDbParameter
         myParameter1 = New OleDb.OleDbParameter
         myParameter2 = New OleDb.OleDbParameter
-        Dim cUniv As UInteger
-        Dim tempV1 As String
-        Dim tempV2 As String
-        Dim tempV3 As String
-        Dim tempV4 As String
-        Dim tempV5 As String
-        Dim tempV8, tempV8H As String
-        Dim tempV9H As String
-        Dim tempV9 As String
-        Dim tempV10 As String
-        Dim tempV11 As String
-        Dim tempV12 As String
-        Dim tempV12H As String
-        Dim tempV13H As String
-        Dim tempV13 As String
-        Dim tempV14 As String
+        Dim charCode As UInteger
+        Dim bodyStart As String
+        Dim verseCellStart As String
+        Dim fontEnd As String
+        Dim trStart As String
+        Dim numberCellStart As String
+        Dim emptyLine As String
+        Dim chineseFont As String
+        Dim tableStart As String
+        Dim headStart As String
+        Dim tableEnd As String
+        Dim headEnd As String
+        Dim trEnd As String
 
-        Dim routeValue As String
-        Dim strScript1 As String
-        Dim sUni As System.Text.Encoding = System.Text.Encoding.Unicode
+        Dim htmStart As String
+        Dim utf16 As System.Text.Encoding = System.Text.Encoding.Unicode
         ' Any runtime error, such as a non-numeric VerseID, a missing file path or a failed query,
         ' ends the method and reaches the caller; the browser keeps the page it showed before.
-        Dim Unic() As Byte
-        Dim Strtemp As String
-        Dim tempVerse As String
+        Dim verseBytes() As Byte
+        Dim pagePath As String
+        Dim verseText As String
 
-        tempV8H = ""
-        tempV8 = " "
-        Dim cnt As Integer
-        cnt = 0
-        Dim strU As String
+        numberCellStart = " "
+        Dim verseNr As Integer
+        verseNr = 0
 
 
-        strU = 0
         If cfontSimpFlag = 0 Then
             ' The query must keep the verse text as the second column, because GetString(1) reads
             ' it by position. cfontSimpFlag picks between the traditional column Verse and the
             ' simplified column VerseS.
-            tempV1 = "SELECT VerseID, Verse, VersePY FROM CUVPY WHERE VerseID>= ? AND VerseID <= ? ORDER BY VerseID"
+            strSQL = "SELECT VerseID, Verse, VersePY FROM CUVPY WHERE VerseID>= ? AND VerseID <= ? ORDER BY VerseID"
         Else
             ' 如果是簡體版
-            tempV1 = "SELECT VerseID, VerseS, VersePY FROM CUVPY WHERE VerseID>= ? AND VerseID <= ? ORDER BY VerseID"
+            strSQL = "SELECT VerseID, VerseS, VersePY FROM CUVPY WHERE VerseID>= ? AND VerseID <= ? ORDER BY VerseID"
 
         End If
 
-        myCmd = New OleDb.OleDbCommand(tempV1)
+        myCmd = New OleDb.OleDbCommand(strSQL)
         myParameter1.Value = CLng(minVerseID)
         myParameter2.Value = CLng(maxVerseID)
         ' OleDb binds "?" placeholders by position, so the minimum must be added before the
@@ -77,37 +67,31 @@ Partial Public Class Browser
         myConnection = New OleDb.OleDbConnection(connectionString)
 
 
-        strScript1 = "<html>"
-        tempV12 = "<head>"
-        HtmlText = "<meta http-equiv=Content-Type content=text/html; charset=UTF-8>"
-        tempV13 = "</head>"
-        tempV2 = "<body>"
-        tempV11 = "<table width='100%' border='0'>"
-        tempV5 = "<tr>"
-        tempV8 = "<td width='6%' valign='top'><div align='center'><font color='maroon'>"
-        tempV8H = "<br></font></div></td>"
-        tempV9 = ""
-        tempV3 = "<td width='94%'>"
-        tempV10 = "<font size=4 face='MingLiU'>"
-        tempV4 = "</font>"
-        tempV14 = "</tr>"
-        tempV9H = "</tr>"
-        tempV13H = "<tr align=""center"" class='wd'>"
-        tempV12H = "</table>"
-        htmlChap = "<td>"
-        tempV8H = "</td>"
-        HtmlText1 = "</body>"
-        HtmlText2 = "</html>"
+        htmStart = "<html>"
+        headStart = "<head>"
+        headMeta = "<meta http-equiv=Content-Type content=text/html; charset=UTF-8>"
+        headEnd = "</head>"
+        bodyStart = "<body>"
+        tableStart = "<table width='100%' border='0'>"
+        trStart = "<tr>"
+        numberCellStart = "<td width='6%' valign='top'><div align='center'><font color='maroon'>"
+        emptyLine = ""
+        verseCellStart = "<td width='94%'>"
+        chineseFont = "<font size=4 face='MingLiU'>"
+        fontEnd = "</font>"
+        trEnd = "</tr>"
+        tableEnd = "</table>"
+        bodyEnd = "</body>"
+        htmEnd = "</html>"
 
-        theCount = 30
 
         ' 在这个时候 创建melsarex.htm 文件
-        Strtemp = tempPathString & "melsarex.htm"
+        pagePath = tempPathString & "melsarex.htm"
 
         ' Releasing file number 1 first keeps FileOpen from failing if an earlier render left it
         ' open. Output mode truncates melsarex.htm.
         FileClose(1)
-        FileOpen(1, Strtemp, OpenMode.Output)
+        FileOpen(1, pagePath, OpenMode.Output)
 
         myConnection.Open()
         myCmd.Connection = myConnection
@@ -115,63 +99,62 @@ Partial Public Class Browser
 
         ' 写入html 的头部信息 因为要写入到Htm文件中，
         ' 所以一个PrintLine 方法就是写入到一行
-        PrintLine(1, (strScript1))
+        PrintLine(1, (htmStart))
 
-        PrintLine(1, (tempV12))
-        PrintLine(1, (HtmlText))
-        PrintLine(1, (tempV13))
+        PrintLine(1, (headStart))
+        PrintLine(1, (headMeta))
+        PrintLine(1, (headEnd))
 
         While myReader.Read
-            txtUniV = ""
+            verseRefs = ""
             ' Displayed verse numbers count rows from 1 and are not read from VerseID, so the
             ' first row shown is always numbered 1.
-            cnt = cnt + 1
-            tempVerse = myReader.GetString(1)
+            verseNr = verseNr + 1
+            verseText = myReader.GetString(1)
             ' Emitting the verse as numeric references keeps the Chinese text pure ASCII, so it
             ' displays correctly whatever encoding FileOpen uses to write the file.
-            Unic = sUni.GetBytes(tempVerse)
-            lenTemp = Len(tempVerse)
+            verseBytes = utf16.GetBytes(verseText)
+            charCount = Len(verseText)
 
             ' Turn each UTF-16 code unit into an HTML numeric reference. Encoding.Unicode is
             ' little-endian, so the high byte sits at i + 1. For example, 神 is U+795E, stored as
             ' bytes 5E 79, giving 0x79 * 256 + 0x5E = 31070, which is written as "&#31070;". A
             ' character outside the BMP yields two references, one for each surrogate. An empty
             ' verse skips the loop and prints an empty cell.
-            For i = 0 To lenTemp * 2 - 1 Step 2
-                cUniv = Unic(i + 1) * 256 + Unic(i)
-                txtUniV = txtUniV & "&#" & cUniv & ";"
+            For i = 0 To charCount * 2 - 1 Step 2
+                charCode = verseBytes(i + 1) * 256 + verseBytes(i)
+                verseRefs = verseRefs & "&#" & charCode & ";"
             Next
-            tempVerse = txtUniV
+            verseText = verseRefs
             ' 因为要写入到Htm文件中，
             ' 所以一个PrintLine 方法就是写入到一行
-            PrintLine(1, (tempV2))
+            PrintLine(1, (bodyStart))
 
-            PrintLine(1, (tempV11))
-            PrintLine(1, (tempV5))
-            PrintLine(1, (tempV8))
-            PrintLine(1, (cnt))
+            PrintLine(1, (tableStart))
+            PrintLine(1, (trStart))
+            PrintLine(1, (numberCellStart))
+            PrintLine(1, (verseNr))
 
-            tempV8H = "</span></sup></p></td><td valign=top class='Normal'> <p><style='font-size:12pt;'>"
-            PrintLine(1, (tempV9))
-            PrintLine(1, (tempV3))
-            PrintLine(1, (tempV10))
-            PrintLine(1, (tempVerse))
-            PrintLine(1, (tempV4))
+            PrintLine(1, (emptyLine))
+            PrintLine(1, (verseCellStart))
+            PrintLine(1, (chineseFont))
+            PrintLine(1, (verseText))
+            PrintLine(1, (fontEnd))
 
 
-            PrintLine(1, (tempV14))
+            PrintLine(1, (trEnd))
         End While
 
 
-        PrintLine(1, (tempV12H))
-        PrintLine(1, (HtmlText1))
-        PrintLine(1, (HtmlText2))
+        PrintLine(1, (tableEnd))
+        PrintLine(1, (bodyEnd))
+        PrintLine(1, (htmEnd))
         ' The file must be closed before navigating, so the browser loads the complete page.
         FileClose(1)
 
         myConnection.Close()
 
-        WebBrowser1.Url = New System.Uri(Strtemp)
+        WebBrowser1.Url = New System.Uri(pagePath)
 
     End Sub
 
