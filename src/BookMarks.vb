@@ -19,7 +19,7 @@ Partial Public Class BookMarks
 
     End Sub
 
-    Private Sub frmBookMarks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BookMarks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadList()
     End Sub
 

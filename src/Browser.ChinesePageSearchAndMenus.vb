@@ -203,18 +203,15 @@ Partial Public Class Browser
     ''' <summary>
     ''' Handles Me.MouseDown, so this fires for right-clicks on the form itself.
     ''' </summary>
-    Private Sub WebBrowser1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub Browser_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         ' 如果是鼠标右键
         Dim iBM As Integer
         Dim iCommand As Integer
-        Dim ichapBM, iverseBM As Integer
-        Dim iBookBM As String
+        Dim ichapBM As Integer
         Dim currentVerseID As String
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
-            strBookNr = strBookNr
-            strChapterNr = strChapterNr
             BookMarks.txtChapID.Text = CStr(iBM)
             BookMarks.txtVerseID.Text = CStr(CInt(strVerseNr))
             BookMarks.Show()
@@ -249,7 +246,7 @@ Partial Public Class Browser
         ' Through the default form instance, the later foundList.Show gets a fresh form.
         foundList.Close()
         foundList.Dispose()
-        seekMatchFalg = 0
+        seekMatchFlag = 0
         Dim searchSQL = ""
         ' A search runs only on Enter, and only when at least one of the Chinese or pinyin boxes
         ' has text.
@@ -267,7 +264,7 @@ Partial Public Class Browser
     Private Sub txtPY_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPY.KeyPress
         foundList.Close()
         foundList.Dispose()
-        seekMatchFalg = 0
+        seekMatchFlag = 0
         ' Same rules as txtCW_KeyPress: the results close on any key, and a search runs on Enter
         ' only if either box has text.
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
@@ -286,7 +283,7 @@ Partial Public Class Browser
     Private Sub searchCW_PY()
         foundList.Close()
         foundList.Dispose()
-        seekMatchFalg = 0
+        seekMatchFlag = 0
         If txtCW.Text = "" And txtPY.Text = "" Then
             Exit Sub
         End If

@@ -220,7 +220,6 @@ Partial Public Class Browser
     ''' getLastStudyID looks for.
     ''' </summary>
     Private Sub saveParams(ByVal inSimpFlag As Integer, ByVal inBCVid As String)
-        Dim strErrInfo As String = ""
         Dim writer As New XmlTextWriter(xmlLSPath, System.Text.Encoding.UTF8)
         With writer
             ' Write out the XML declaration
@@ -235,7 +234,6 @@ Partial Public Class Browser
             ' Write the root element
             .WriteStartElement("InitParams")
 
-            Dim lvi As New ListViewItem
             ' Write the note element
             .WriteStartElement("Param")
             ' The integer flag is stored as text and read back with CInt.
@@ -258,7 +256,7 @@ Partial Public Class Browser
     ' Read the saved parameters from the XML document
     Private Function getLastStudyID()
         ' Load the file and start reading from it
-        Dim strErrInfo As String = ""
+        Dim lastStudyID As String = ""
         ' The file at xmlLSPath must exist and be well-formed XML; nothing here catches the
         ' exception the reader throws otherwise.
         Dim reader As New XmlTextReader(xmlLSPath)
@@ -283,13 +281,13 @@ Partial Public Class Browser
                         ' CInt throw.
                         cfontSimpFlag = CInt(reader.Value)
                     ElseIf elementName = "LastStudy" Then
-                        strErrInfo = reader.Value
+                        lastStudyID = reader.Value
                     End If
             End Select
         End While
         reader.Close()
         ' Returns "" when the file has no LastStudy text.
-        Return strErrInfo
+        Return lastStudyID
     End Function
 
     Private Sub tsbHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbHelp.Click
@@ -305,7 +303,7 @@ Partial Public Class Browser
         WebBrowser1.Url = New System.Uri("http://www.publisher.example/pyBible/index.htm")
     End Sub
 
-    Private Sub tsbGospel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbContactUs.Click
+    Private Sub tsbContactUs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbContactUs.Click
         ' FileName is replaced on the next line, so Outlook.exe is never used; the mailto: target
         ' is opened through the shell by whatever mail handler the system has registered.
         Dim myProcessStartInfo As New ProcessStartInfo("Outlook.exe")

@@ -5,14 +5,14 @@ Public Class Sites
     Private lvwColumnSorter As ListViewColumnSorter
     Private Shared selIdx As Integer
     Private Shared cntSites As Integer
-    Private Sub frmSites_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Sites_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         '-- To ADD TOOL BUTTONS
         Browser.AddToolStripButtons()
 
     End Sub
 
-    Private Sub frmSites_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Sites_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         LoadList()
 
