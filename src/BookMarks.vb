@@ -210,7 +210,7 @@ Partial Public Class BookMarks
         ' SelectedIndices.
         For rmItemIdx = 0 To rmCount - 1
             ReDim Preserve rmIdx(rmItemIdx + 1)
-            rmIdx(rmItemIdx) = CInt(rmItems(rmItemIdx).ToString())
+            rmIdx(rmItemIdx) = rmItems(rmItemIdx)
         Next
 
         'Remove multiple selected ListViewItems in listview
@@ -785,7 +785,7 @@ ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvwBookMarks.Colum
 
             ' The point is converted to form coordinates, so the list's Left and Top are subtracted.
             ' For example, with Top 137, a form y of 200 becomes list y 63.
-            ht = CType(lvwBookMarks.Top.ToString, Integer)
+            ht = lvwBookMarks.Top
             Dim p As Point = Me.PointToClient(New Point(e.X, e.Y))
 
             Dim dragToItem As ListViewItem = lvwBookMarks.GetItemAt(p.X - lvwBookMarks.Left, p.Y - ht)

@@ -250,7 +250,7 @@ Partial Public Class Browser
         Dim searchSQL = ""
         ' A search runs only on Enter, and only when at least one of the Chinese or pinyin boxes
         ' has text.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             If txtCW.Text = "" And txtPY.Text = "" Then
                 Exit Sub
             End If
@@ -267,7 +267,7 @@ Partial Public Class Browser
         seekMatchFlag = 0
         ' Same rules as txtCW_KeyPress: the results close on any key, and a search runs on Enter
         ' only if either box has text.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             If txtCW.Text = "" And txtPY.Text = "" Then
                 Exit Sub
             End If

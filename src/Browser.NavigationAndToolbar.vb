@@ -5,7 +5,7 @@ Partial Public Class Browser
 
     Private Sub ChapterNr_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ChapterNr.KeyPress
         'EnterKey is generally the same as clicking the active button
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' An empty box is ignored, so strChapterNr keeps its previous value.
             If ChapterNr.Text = "" Then Exit Sub
             ' strChapterNr is set before the dispatch, the same order the toolbar handlers use.

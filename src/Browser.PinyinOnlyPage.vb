@@ -207,7 +207,7 @@ Partial Public Class Browser
 
             For k = syllableCount To syllableCount - 2 Step -1
 
-                If syllables(syllableCount) = "" Or syllables(syllableCount) = CStr(Chr(10)) Then
+                If syllables(syllableCount) = "" Or syllables(syllableCount) = vbLf Then
 
                     syllableCount = syllableCount - 1
 

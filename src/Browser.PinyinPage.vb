@@ -194,11 +194,11 @@ Partial Public Class Browser
                     End If
                 End If
             Next
-            ' Drops up to three trailing tokens that are empty or a bare line feed (Chr(10)) from
+            ' Drops up to three trailing tokens that are empty or a bare line feed (vbLf) from
             ' the count.
             syllableCount = UBound(syllables)
             For intj = syllableCount To syllableCount - 2 Step -1
-                If syllables(syllableCount) = "" Or syllables(syllableCount) = Chr(10) Then
+                If syllables(syllableCount) = "" Or syllables(syllableCount) = vbLf Then
                     syllableCount = syllableCount - 1
                 End If
             Next

@@ -74,7 +74,7 @@ Friend Module UI
     End Sub
 
     Friend Sub PressEnter(ByVal target As Control)
-        Raise(target, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Raise(target, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
     End Sub
 
     ' The page that the program last wrote under this name.
