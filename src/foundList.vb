@@ -11,11 +11,11 @@ Public Class foundList
     ''' </summary>
     Private Sub foundList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strBookName As String
-        Dim nBookNrS As Integer
-        Dim nString As String
-        Dim sBookNr As String
-        Dim nBookNr As Integer
         Dim nChapterNr As Integer
+        Dim sChapterNr As String
+        Dim sBookNr As String
+        Dim itemNr As Integer
+        Dim nVerseNr As Integer
         Dim CommonVerse As String
         Dim strVerseNr As String
         Dim strVersePY As String
@@ -24,7 +24,7 @@ Public Class foundList
         lvwFoundVerses.Items.Clear()
 
         ' VerseSearch must run first: it sets countTable, which the checks and the loop below use.
-        Dim tempVSS As DataSet = VerseSearch(seekVersePY, seekVerse)
+        Dim foundVerses As DataSet = VerseSearch(seekVersePY, seekVerse)
 
         lvwFoundVerses.FullRowSelect = False
 
@@ -53,46 +53,46 @@ Public Class foundList
 
         Dim n As Integer
         For n = 0 To countTable - 1
-            ' nBookNr starts at 0 and is raised before use, so the global arrays are 1-based: list
+            ' itemNr starts at 0 and is raised before use, so the global arrays are 1-based: list
             ' row k is stored at index k + 1. The double-click and right-click handlers rely on
             ' this offset.
-            nBookNr = nBookNr + 1
+            itemNr = itemNr + 1
             ' ReDim Preserve resizes to the current count on each pass, so the first pass cuts
             ' back any longer array left by an earlier search. After the loop the upper bound is
             ' countTable, and index 0 is never written.
-            ReDim Preserve gstrVerseID(nBookNr)
-            DispReferenceNr = tempVSS.Tables(0).Rows(n).Item(1).ToString
-            gstrVerseID(nBookNr) = tempVSS.Tables(0).Rows(n).Item(1).ToString
+            ReDim Preserve gstrVerseID(itemNr)
+            DispReferenceNr = foundVerses.Tables(0).Rows(n).Item(1).ToString
+            gstrVerseID(itemNr) = foundVerses.Tables(0).Rows(n).Item(1).ToString
             ' A verse ID is the book number followed by a 3-digit chapter and a 3-digit verse; the
             ' book part is whatever precedes the last 6 characters. Example: "12003016" gives book
             ' "12", chapter "003" and verse "016". An ID shorter than 6 characters makes the Mid
             ' length negative, and Mid raises an error.
             sBookNr = Mid(DispReferenceNr, 1, Len(DispReferenceNr) - 6)
-            nString = Mid(DispReferenceNr, Len(sBookNr) + 1, 3)
+            sChapterNr = Mid(DispReferenceNr, Len(sBookNr) + 1, 3)
             strVerseNr = Mid(DispReferenceNr, Len(sBookNr) + 4, 3)
 
-            ReDim Preserve gstrVerse(nBookNr)
+            ReDim Preserve gstrVerse(itemNr)
             ' Column positions come from SELECT * on CUVPY. Column 1 is the verse ID, column 2 the
             ' text shown when cfontSimpFlag is 0, and column 3 the text shown otherwise.
             If cfontSimpFlag = 0 Then
-                CommonVerse = tempVSS.Tables(0).Rows(n).Item(2).ToString
-                gstrVerse(nBookNr) = tempVSS.Tables(0).Rows(n).Item(2).ToString
+                CommonVerse = foundVerses.Tables(0).Rows(n).Item(2).ToString
+                gstrVerse(itemNr) = foundVerses.Tables(0).Rows(n).Item(2).ToString
             Else
-                CommonVerse = tempVSS.Tables(0).Rows(n).Item(3).ToString
-                gstrVerse(nBookNr) = tempVSS.Tables(0).Rows(n).Item(3).ToString
+                CommonVerse = foundVerses.Tables(0).Rows(n).Item(3).ToString
+                gstrVerse(itemNr) = foundVerses.Tables(0).Rows(n).Item(3).ToString
             End If
 
             strBookName = cvtoBookName(sBookNr)
-            ' nBookNrS receives the chapter and nChapterNr the verse. Converting them to numbers
-            ' drops leading zeros, so "003" is shown as 3.
-            nBookNrS = CInt(nString)
-            nChapterNr = strVerseNr
+            ' Converting the chapter and the verse to numbers drops leading zeros, so "003" is
+            ' shown as 3.
+            nChapterNr = CInt(sChapterNr)
+            nVerseNr = strVerseNr
 
-            ListViewMakeRow(lvwFoundVerses, strBookName, CStr(nBookNrS), CStr(nChapterNr), CommonVerse)
+            ListViewMakeRow(lvwFoundVerses, strBookName, CStr(nChapterNr), CStr(nVerseNr), CommonVerse)
 
-            ReDim Preserve gstrVersePY(nBookNr)
-            strVersePY = tempVSS.Tables(0).Rows(n).Item(3).ToString
-            gstrVersePY(nBookNr) = tempVSS.Tables(0).Rows(n).Item(3).ToString
+            ReDim Preserve gstrVersePY(itemNr)
+            strVersePY = foundVerses.Tables(0).Rows(n).Item(3).ToString
+            gstrVersePY(itemNr) = foundVerses.Tables(0).Rows(n).Item(3).ToString
         Next n
 
     End Sub
@@ -237,7 +237,7 @@ Public Class foundList
     End Function
 
     Private Sub lvwFoundVerses_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwFoundVerses.DoubleClick
-        Dim nBookNr As Integer
+        Dim nChapterNr As Integer
         Dim nSelectedItemIndex As Integer
         Dim bBookName As String
         ' Assumes an item is selected; SelectedItems.Item(0) raises an error otherwise.
@@ -249,16 +249,15 @@ Public Class foundList
         ' The list row index is offset by one because the arrays are filled from index 1.
         strVerseID = gstrVerseID(nSelectedItemIndex + 1)
 
-        ' Same split as in foundList_Load. nBookNr holds the chapter number here, and strChapterNr
-        ' is then rewritten without leading zeros.
+        ' Same split as in foundList_Load. strChapterNr is then rewritten without leading zeros.
         strBookNr = Mid(strVerseID, 1, Len(strVerseID) - 6)
         strChapterNr = Mid(strVerseID, Len(strBookNr) + 1, 3)
-        nBookNr = CInt(strChapterNr)
+        nChapterNr = CInt(strChapterNr)
 
-        strChapterNr = CStr(nBookNr)
+        strChapterNr = CStr(nChapterNr)
         ' The chapter and verse globals and Browser.ChapterNr are set before the book handler is
         ' called, so they are in place when it runs.
-        Browser.ChapterNr.Text = CStr(nBookNr)
+        Browser.ChapterNr.Text = CStr(nChapterNr)
         strVerseNr = Mid(strVerseID, Len(strBookNr) + 4, 3)
 
         ' strBookNr is compared as text, so only unpadded values "1" to "66" open a book. Anything
@@ -400,7 +399,7 @@ Public Class foundList
     End Sub
 
     Private Sub lvwFoundVerses_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvwFoundVerses.MouseDown
-        Dim nBookNr As Integer
+        Dim nChapterNr As Integer
         Dim nSelectedItemIndex As Integer
         Dim bBookName As String
 
@@ -419,16 +418,16 @@ Public Class foundList
 
             strBookNr = Mid(strVerseID, 1, Len(strVerseID) - 6)
             strChapterNr = Mid(strVerseID, Len(strBookNr) + 1, 3)
-            nBookNr = CInt(strChapterNr)
+            nChapterNr = CInt(strChapterNr)
 
-            strChapterNr = CStr(nBookNr)
-            Browser.ChapterNr.Text = CStr(nBookNr)
+            strChapterNr = CStr(nChapterNr)
+            Browser.ChapterNr.Text = CStr(nChapterNr)
             strVerseNr = Mid(strVerseID, Len(strBookNr) + 4, 3)
 
             ' Shown first, so its Load does not clear the fields filled below.
             BookMarks.Show()
             BookMarks.txtBookID.Text = cvtoBookName(strBookNr)
-            BookMarks.txtChapID.Text = CStr(nBookNr)
+            BookMarks.txtChapID.Text = CStr(nChapterNr)
             ' CInt drops the verse's leading zeros, so "016" becomes 16.
             BookMarks.txtVerseID.Text = CStr(CInt(strVerseNr))
         End If
@@ -440,143 +439,143 @@ Public Class foundList
     ''' value other than "1" to "66" returns "".
     ''' </summary>
     Public Function cvtoBookName(ByVal inBookNr As String)
-        Dim BKNAMESx As String = ""
+        Dim bookName As String = ""
 
         If inBookNr = "1" Then
-            BKNAMESx = Browser.TSButton1.Text
+            bookName = Browser.TSButton1.Text
         ElseIf inBookNr = "2" Then
-            BKNAMESx = Browser.TSButton2.Text
+            bookName = Browser.TSButton2.Text
         ElseIf inBookNr = "3" Then
-            BKNAMESx = Browser.TSButton3.Text
+            bookName = Browser.TSButton3.Text
         ElseIf inBookNr = "4" Then
-            BKNAMESx = Browser.TSButton4.Text
+            bookName = Browser.TSButton4.Text
         ElseIf inBookNr = "5" Then
-            BKNAMESx = Browser.TSButton5.Text
+            bookName = Browser.TSButton5.Text
         ElseIf inBookNr = "6" Then
-            BKNAMESx = Browser.TSButton6.Text
+            bookName = Browser.TSButton6.Text
         ElseIf inBookNr = "7" Then
-            BKNAMESx = Browser.TSButton7.Text
+            bookName = Browser.TSButton7.Text
         ElseIf inBookNr = "8" Then
-            BKNAMESx = Browser.TSButton8.Text
+            bookName = Browser.TSButton8.Text
         ElseIf inBookNr = "9" Then
-            BKNAMESx = Browser.TSButton9.Text
+            bookName = Browser.TSButton9.Text
         ElseIf inBookNr = "10" Then
-            BKNAMESx = Browser.TSButton10.Text
+            bookName = Browser.TSButton10.Text
         ElseIf inBookNr = "11" Then
-            BKNAMESx = Browser.TSButton11.Text
+            bookName = Browser.TSButton11.Text
         ElseIf inBookNr = "12" Then
-            BKNAMESx = Browser.TSButton12.Text
+            bookName = Browser.TSButton12.Text
         ElseIf inBookNr = "13" Then
-            BKNAMESx = Browser.TSButton13.Text
+            bookName = Browser.TSButton13.Text
         ElseIf inBookNr = "14" Then
-            BKNAMESx = Browser.TSButton14.Text
+            bookName = Browser.TSButton14.Text
         ElseIf inBookNr = "15" Then
-            BKNAMESx = Browser.TSButton15.Text
+            bookName = Browser.TSButton15.Text
         ElseIf inBookNr = "16" Then
-            BKNAMESx = Browser.TSButton16.Text
+            bookName = Browser.TSButton16.Text
         ElseIf inBookNr = "17" Then
-            BKNAMESx = Browser.TSButton17.Text
+            bookName = Browser.TSButton17.Text
         ElseIf inBookNr = "18" Then
-            BKNAMESx = Browser.TSButton18.Text
+            bookName = Browser.TSButton18.Text
         ElseIf inBookNr = "19" Then
-            BKNAMESx = Browser.TSButton19.Text
+            bookName = Browser.TSButton19.Text
         ElseIf inBookNr = "20" Then
-            BKNAMESx = Browser.TSButton20.Text
+            bookName = Browser.TSButton20.Text
         ElseIf inBookNr = "21" Then
-            BKNAMESx = Browser.TSButton21.Text
+            bookName = Browser.TSButton21.Text
         ElseIf inBookNr = "22" Then
-            BKNAMESx = Browser.TSButton22.Text
+            bookName = Browser.TSButton22.Text
         ElseIf inBookNr = "23" Then
-            BKNAMESx = Browser.TSButton23.Text
+            bookName = Browser.TSButton23.Text
         ElseIf inBookNr = "24" Then
-            BKNAMESx = Browser.TSButton24.Text
+            bookName = Browser.TSButton24.Text
         ElseIf inBookNr = "25" Then
-            BKNAMESx = Browser.TSButton25.Text
+            bookName = Browser.TSButton25.Text
         ElseIf inBookNr = "26" Then
-            BKNAMESx = Browser.TSButton26.Text
+            bookName = Browser.TSButton26.Text
         ElseIf inBookNr = "27" Then
-            BKNAMESx = Browser.TSButton27.Text
+            bookName = Browser.TSButton27.Text
         ElseIf inBookNr = "28" Then
-            BKNAMESx = Browser.TSButton28.Text
+            bookName = Browser.TSButton28.Text
         ElseIf inBookNr = "29" Then
-            BKNAMESx = Browser.TSButton29.Text
+            bookName = Browser.TSButton29.Text
         ElseIf inBookNr = "30" Then
-            BKNAMESx = Browser.TSButton30.Text
+            bookName = Browser.TSButton30.Text
         ElseIf inBookNr = "31" Then
-            BKNAMESx = Browser.TSButton31.Text
+            bookName = Browser.TSButton31.Text
         ElseIf inBookNr = "32" Then
-            BKNAMESx = Browser.TSButton32.Text
+            bookName = Browser.TSButton32.Text
         ElseIf inBookNr = "33" Then
-            BKNAMESx = Browser.TSButton33.Text
+            bookName = Browser.TSButton33.Text
         ElseIf inBookNr = "34" Then
-            BKNAMESx = Browser.TSButton34.Text
+            bookName = Browser.TSButton34.Text
         ElseIf inBookNr = "35" Then
-            BKNAMESx = Browser.TSButton35.Text
+            bookName = Browser.TSButton35.Text
         ElseIf inBookNr = "36" Then
-            BKNAMESx = Browser.TSButton36.Text
+            bookName = Browser.TSButton36.Text
         ElseIf inBookNr = "37" Then
-            BKNAMESx = Browser.TSButton37.Text
+            bookName = Browser.TSButton37.Text
         ElseIf inBookNr = "38" Then
-            BKNAMESx = Browser.TSButton38.Text
+            bookName = Browser.TSButton38.Text
         ElseIf inBookNr = "39" Then
-            BKNAMESx = Browser.TSButton39.Text
+            bookName = Browser.TSButton39.Text
         ElseIf inBookNr = "40" Then
-            BKNAMESx = Browser.TSButton40.Text
+            bookName = Browser.TSButton40.Text
         ElseIf inBookNr = "41" Then
-            BKNAMESx = Browser.TSButton41.Text
+            bookName = Browser.TSButton41.Text
         ElseIf inBookNr = "42" Then
-            BKNAMESx = Browser.TSButton42.Text
+            bookName = Browser.TSButton42.Text
         ElseIf inBookNr = "43" Then
-            BKNAMESx = Browser.TSButton43.Text
+            bookName = Browser.TSButton43.Text
         ElseIf inBookNr = "44" Then
-            BKNAMESx = Browser.TSButton44.Text
+            bookName = Browser.TSButton44.Text
         ElseIf inBookNr = "45" Then
-            BKNAMESx = Browser.TSButton45.Text
+            bookName = Browser.TSButton45.Text
         ElseIf inBookNr = "46" Then
-            BKNAMESx = Browser.TSButton46.Text
+            bookName = Browser.TSButton46.Text
         ElseIf inBookNr = "47" Then
-            BKNAMESx = Browser.TSButton47.Text
+            bookName = Browser.TSButton47.Text
         ElseIf inBookNr = "48" Then
-            BKNAMESx = Browser.TSButton48.Text
+            bookName = Browser.TSButton48.Text
         ElseIf inBookNr = "49" Then
-            BKNAMESx = Browser.TSButton49.Text
+            bookName = Browser.TSButton49.Text
         ElseIf inBookNr = "50" Then
-            BKNAMESx = Browser.TSButton50.Text
+            bookName = Browser.TSButton50.Text
         ElseIf inBookNr = "51" Then
-            BKNAMESx = Browser.TSButton51.Text
+            bookName = Browser.TSButton51.Text
         ElseIf inBookNr = "52" Then
-            BKNAMESx = Browser.TSButton52.Text
+            bookName = Browser.TSButton52.Text
         ElseIf inBookNr = "53" Then
-            BKNAMESx = Browser.TSButton53.Text
+            bookName = Browser.TSButton53.Text
         ElseIf inBookNr = "54" Then
-            BKNAMESx = Browser.TSButton54.Text
+            bookName = Browser.TSButton54.Text
         ElseIf inBookNr = "55" Then
-            BKNAMESx = Browser.TSButton55.Text
+            bookName = Browser.TSButton55.Text
         ElseIf inBookNr = "56" Then
-            BKNAMESx = Browser.TSButton56.Text
+            bookName = Browser.TSButton56.Text
         ElseIf inBookNr = "57" Then
-            BKNAMESx = Browser.TSButton57.Text
+            bookName = Browser.TSButton57.Text
         ElseIf inBookNr = "58" Then
-            BKNAMESx = Browser.TSButton58.Text
+            bookName = Browser.TSButton58.Text
         ElseIf inBookNr = "59" Then
-            BKNAMESx = Browser.TSButton59.Text
+            bookName = Browser.TSButton59.Text
         ElseIf inBookNr = "60" Then
-            BKNAMESx = Browser.TSButton60.Text
+            bookName = Browser.TSButton60.Text
         ElseIf inBookNr = "61" Then
-            BKNAMESx = Browser.TSButton61.Text
+            bookName = Browser.TSButton61.Text
         ElseIf inBookNr = "62" Then
-            BKNAMESx = Browser.TSButton62.Text
+            bookName = Browser.TSButton62.Text
         ElseIf inBookNr = "63" Then
-            BKNAMESx = Browser.TSButton63.Text
+            bookName = Browser.TSButton63.Text
         ElseIf inBookNr = "64" Then
-            BKNAMESx = Browser.TSButton64.Text
+            bookName = Browser.TSButton64.Text
         ElseIf inBookNr = "65" Then
-            BKNAMESx = Browser.TSButton65.Text
+            bookName = Browser.TSButton65.Text
         ElseIf inBookNr = "66" Then
-            BKNAMESx = Browser.TSButton66.Text
+            bookName = Browser.TSButton66.Text
         End If
 
-        cvtoBookName = BKNAMESx
+        cvtoBookName = bookName
 
     End Function
 
