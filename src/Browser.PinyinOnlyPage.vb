@@ -6,7 +6,6 @@ Partial Public Class Browser
     Private Sub showHtmOnlyPY(ByVal minVerseID As String, ByVal maxVerseID As String)
 
         Dim firstCharCode As String
-        Dim cmd2 As New OleDbCommand
         Dim rowNr As Integer, r As Integer
         Dim verseNr As String
         Dim i As Integer, j As Integer
@@ -16,27 +15,25 @@ Partial Public Class Browser
         Dim verseCmd As OleDbCommand
         Dim rdr2 As OleDbDataReader
         Dim mismatchedVerses() As Integer
-        Dim pagePath As String, PYtdEndTag2 As String, PYtdStartTag2mainbody As String, htmHeadStartTagApost As String
+        Dim pagePath As String, PYtdStartTag2mainbody As String, htmHeadStartTagApost As String
         Dim htmHeadEndTagApost As String, htmStartTagApost As String, htmEndTagApost As String
-        Dim charInt As Integer, k As Integer, m As Integer, fullRows As Integer
-        Dim param1 As New OleDbParameter, param2 As New OleDbParameter, param3 As New OleDbParameter
+        Dim charInt As Integer, k As Integer, fullRows As Integer
+        Dim param1 As New OleDbParameter, param2 As New OleDbParameter
         Dim markPos As Integer, periodPos As Integer
-        Dim pyInt() As Integer, pyInt2() As Integer
+        Dim pyInt() As Integer
         Dim syllables() As String, verseChars() As String
         Dim syllableCount As Integer, charCount As Integer
         Dim PYMark As String, asciiMark As String, sqlstm As String, verseText As String, versePinyin As String
-        Dim PYTableEndTag, PYTrEndTag2, PYTrStartTag, PYTrFRstartTag, PYTrFREndTag, PYTrFRdetstartTag, PYTdStartTag1aFR, PYtdEndTag1 As String
+        Dim PYTableEndTag, PYTrFRstartTag, PYTrFREndTag, PYTrFRdetstartTag, PYtdEndTag1 As String
         Dim PYbodyString As String, lineText As String
         Dim tones() As String
-        Dim PYtdStartTag2Str, PYTrEndTag, PYtdStartTag3Chinese, PYtdStartTag1 As String
-        Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
+        Dim PYTrEndTag, PYtdStartTag1 As String
 
         ' Any error, such as a database that can't be opened or a reading with fewer entries than
         ' the verse has characters, ends this sub and reaches the caller.
 
         PYMark = " "
         Dim htmHeadMetaUtf8Apost As String
-        Dim numOfAllVerses As Integer = 0
         verseNr = CStr(0)
 
         Dim grfx As Graphics
@@ -69,18 +66,9 @@ Partial Public Class Browser
         PYTrFREndTag = ".gif'><br>"
         PYTrFRdetstartTag = "</font></td>"
 
-        PYTdStartTag1aFR = "<td><font size=2><br>"
-
         PYTrEndTag = "</tr>"
 
-        PYtdStartTag2Str = "<tr align=""center"" class='wd'>"
-
-        PYtdStartTag3Chinese = "<font size=3 face=""MingLiU"">"
-        PYtdEndTag2 = "</font>"
-
         PYTableEndTag = "</table>"
-        PYTrStartTag = "<td>"
-        PYTrEndTag2 = "</td>"
 
         htmHeadEndTagApost = "</head>"
         htmEndTagApost = "</html>"
@@ -157,8 +145,6 @@ Partial Public Class Browser
 
             'PY of the whole verse is saved in syllables()
             verseText = rdr2.GetString(1)
-            ReDim Preserve pyInt2(0)
-            pyInt2(0) = 0
             ReDim Preserve verseChars(0)
             verseChars(0) = ""
 
@@ -228,7 +214,6 @@ Partial Public Class Browser
                     markPos = InStr(1, syllables(j), asciiMark, CompareMethod.Text)
                     If markPos = 0 Then
 
-                        m = Len(syllables(j))
                         ' r is not reset per verse, so mismatchedVerses gathers one entry per
                         ' mismatched verse over the whole range.
                         r = r + 1
@@ -245,8 +230,6 @@ Partial Public Class Browser
                         markPos = InStr(1, syllables(j), asciiMark, CompareMethod.Text)
 
                         If markPos = 0 Then
-
-                            m = Len(syllables(j))
 
                             r = r + 1
 
@@ -270,8 +253,6 @@ Partial Public Class Browser
 
                         If markPos = 0 And periodPos = 0 Then
 
-                            m = Len(syllables(j))
-
                             r = r + 1
 
                             ReDim Preserve mismatchedVerses(r)
@@ -292,8 +273,6 @@ Partial Public Class Browser
 
                         If markPos = 0 And periodPos = 0 Then
 
-                            m = Len(syllables(j))
-
                             r = r + 1
 
                             ReDim Preserve mismatchedVerses(r)
@@ -313,8 +292,6 @@ Partial Public Class Browser
                         periodPos = InStr(1, syllables(j), asciiMark, CompareMethod.Text)
 
                         If markPos = 0 And periodPos = 0 Then
-
-                            m = Len(syllables(j))
 
                             r = r + 1
 
@@ -341,7 +318,6 @@ Partial Public Class Browser
 
                 lineText = lineText & syllables(k) & " "
                 grfx = CreateGraphics()
-                lineSize = New SizeF
                 Dim tahoma As New Font("Tahoma", 9)
                 lineSize = grfx.MeasureString(lineText, tahoma)
                 tahoma.Dispose()
@@ -350,7 +326,6 @@ Partial Public Class Browser
                 'Measure Width of string lineText to determine if auto-wrap and find start position
 
                 If lineSize.Width > 744 Then
-                    lineSize.Width = lineSize.Width
                     k = k - 1
                     Exit For
                 End If
@@ -615,8 +590,6 @@ Partial Public Class Browser
 
             PrintLine(1, PYTableEndTag)
 
-            numOfAllVerses = numOfAllVerses + 1
-
         End While
 
         PrintLine(1, htmHeadEndTagApost)
@@ -624,7 +597,6 @@ Partial Public Class Browser
         PrintLine(1, htmEndTagApost)
 
         FileClose(1)
-        numOfAllVerses = numOfAllVerses
 
         cnn.Close()
         WebBrowser1.Url = New Uri(pagePath)

@@ -15,7 +15,6 @@ Partial Public Class Browser
                         )
         Dim firstCharCode As String
         Dim charCode As UInt32
-        Dim oleCommand As New OleDbCommand
         Dim intj As Integer
         Dim intr As Integer
         Dim n As Integer
@@ -27,7 +26,6 @@ Partial Public Class Browser
         Dim dr As OleDbDataReader
         Dim mismatchedVerses() As Integer
         Dim allHtmlPath As String
-        Dim icount As Integer
         Dim fontEnd As String
         Dim tableHtml1 As String
         Dim headHtml2 As String
@@ -36,17 +34,13 @@ Partial Public Class Browser
         Dim headHtml5 As String
         Dim inti As Integer
         Dim i2 As Integer
-        Dim jcount As Integer
-        Dim intNrcd As Integer
         Dim prmMin As OleDbParameter
         Dim prmMax As OleDbParameter
-        Dim prmVerse As New OleDbParameter
         prmMin = New OleDbParameter
         prmMax = New OleDbParameter
         Dim nQuotationStart As Integer
         Dim nQuotationEnd As Integer
         Dim spacePos() As Integer
-        Dim puncMarks() As Integer
         Dim syllables() As String
         Dim verseChars() As String
         Dim syllableCount As Integer
@@ -73,7 +67,6 @@ Partial Public Class Browser
         ' method and reaches the caller instead of writing wrong cells.
         Dim spacestr As String = " "
         Dim headHtml3 As String
-        Dim intq As Integer = 0
         Dim verseNr As String = 0
         Dim bytesHtml1 As Byte()
         Dim bytesHtml2 As Byte()
@@ -164,8 +157,6 @@ Partial Public Class Browser
                 End If
             End While
             strCN = dr.GetString((1))
-            ReDim Preserve puncMarks(0)
-            puncMarks(0) = 0
             ReDim Preserve verseChars(0)
             verseChars(0) = ""
             ' Characters are stored 1-based so that character i lines up with pinyin token i.
@@ -211,7 +202,6 @@ Partial Public Class Browser
                     asciiMark = "("
                     nQuotationStart = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 Then
-                        intNrcd = Len(syllables(p))
                         intr = intr + 1
                         ReDim Preserve mismatchedVerses(intr)
                         mismatchedVerses(intr) = verseNr + 1
@@ -221,7 +211,6 @@ Partial Public Class Browser
                     asciiMark = ")"
                     nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationEnd = 0 Then
-                        intNrcd = Len(syllables(p))
                         intr = intr + 1
                         ReDim Preserve mismatchedVerses(intr)
                         mismatchedVerses(intr) = verseNr + 1
@@ -233,7 +222,6 @@ Partial Public Class Browser
                     asciiMark = "."
                     nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 And nQuotationEnd = 0 Then
-                        intNrcd = Len(syllables(p))
                         intr = intr + 1
                         ReDim Preserve mismatchedVerses(intr)
                         mismatchedVerses(intr) = verseNr + 1
@@ -245,7 +233,6 @@ Partial Public Class Browser
                     asciiMark = "."
                     nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 And nQuotationEnd = 0 Then
-                        intNrcd = Len(syllables(p))
                         intr = intr + 1
                         ReDim Preserve mismatchedVerses(intr)
                         mismatchedVerses(intr) = verseNr + 1
@@ -257,7 +244,6 @@ Partial Public Class Browser
                     asciiMark = "."
                     nQuotationEnd = InStr(1, syllables(p), asciiMark, vbTextCompare)
                     If nQuotationStart = 0 And nQuotationEnd = 0 Then
-                        intNrcd = Len(syllables(p))
                         intr = intr + 1
                         ReDim Preserve mismatchedVerses(intr)
                         mismatchedVerses(intr) = verseNr + 1
@@ -279,7 +265,6 @@ Partial Public Class Browser
                 grfx.Dispose()
                 'Check to see if it meets the condition
                 If fTotalSize.Width > (744) Then
-                    fTotalSize.Width = fTotalSize.Width
                     i2 = i2 - 1
                     Exit For
                 End If
@@ -425,8 +410,6 @@ Partial Public Class Browser
                         PrintLine(1, strPY)
                         PrintLine(1, tableHtml2)
                         bytesHtml4 = utf16.GetBytes(strCN)
-                        icount = (charsPerRow * intj - 1) * 2
-                        jcount = ((charsPerRow * intj - 1) * 2) + ((charsPerRow * 2) - 1)
                         For inti = (charsPerRow * intj - 1) * 2 To ((charsPerRow * intj - 1) * 2) + ((charsPerRow * 2) - 1) Step 2
                             charCode = ((bytesHtml4(inti + 1) * 256) + bytesHtml4(inti))
                             strPY = tdStart & chineseFont & "&#" & charCode & ";" & fontEnd & tdEnd
@@ -478,7 +461,6 @@ Partial Public Class Browser
                         PrintLine(1, strPY)
                     Next
                 Else
-                    fullRows = fullRows
                     PrintLine(1, tableHtml1)
                     strPY = tdStart & tdEnd
                     PrintLine(1, strPY)
@@ -524,13 +506,11 @@ Partial Public Class Browser
             End If
             PrintLine(1, tableHtml7)
             PrintLine(1, tableEnd)
-            intq = intq + 1
         End While
         PrintLine(1, headHtml4)
         PrintLine(1, headHtml5)
         ' The file has to be closed before navigating so the browser reads the complete page.
         FileClose(1)
-        intq = intq
         cn.Close()
         ' A local path becomes a file URI, and the browser loads the page from disk.
         WebBrowser1.Url = New Uri(allHtmlPath)

@@ -265,14 +265,11 @@ Public Class Sites
             'get location of ListView
             top = lvwWebSites.Top
 
-            Dim [sTop] As String = top.ToString
-            Dim topPos As Integer = CInt([sTop])
-
             'convert screen coordinates to client coordinates
             Dim MouseCoords As Point = Me.PointToClient(New System.Drawing.Point(e.X, e.Y))
             ' MouseCoords is form-relative, so subtracting the list's Left and Top gives list-relative
             ' X and Y.
-            Dim myLI As ListViewItem = lvwWebSites.GetItemAt(MouseCoords.X - lvwWebSites.Left, MouseCoords.Y - topPos)
+            Dim myLI As ListViewItem = lvwWebSites.GetItemAt(MouseCoords.X - lvwWebSites.Left, MouseCoords.Y - top)
 
             If (myLI Is Nothing) Then
                 InDragOver = False
