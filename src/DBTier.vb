@@ -231,13 +231,9 @@ Public Class DBTier
 
         Dim strSelect As String
         Dim strVerseID As String
-        Dim OleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
         Dim OleDbConnection As System.Data.OleDb.OleDbConnection
-        Dim OleDbCommand0 As System.Data.OleDb.OleDbCommand
+        Dim OleDbCommand As System.Data.OleDb.OleDbCommand
         Dim OleDbDataReader As System.Data.OleDb.OleDbDataReader
-        Dim OleDbParameter As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter()
-        Dim OleDbParameter2 As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter()
-        Dim OleDbParameter3 As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter()
 
         strChapterNr = pyBibleFREE.Browser.ChapterNr.Text
 
@@ -257,19 +253,18 @@ Public Class DBTier
         strVerseID = strBookNr & strChapterNr & strVerseNr
 
         strSelect = "SELECT VerseID, Verse, VersePY FROM CUVPY WHERE VerseID=?"
-        OleDbCommand0 = New System.Data.OleDb.OleDbCommand(strSelect)
-        OleDbCommand0.Parameters.AddWithValue("VerseID", strVerseID)
+        OleDbCommand = New System.Data.OleDb.OleDbCommand(strSelect)
+        OleDbCommand.Parameters.AddWithValue("VerseID", strVerseID)
 
         OleDbConnection = New System.Data.OleDb.OleDbConnection(DBTier.connectionString)
 
         Try
             OleDbConnection.Open()
-            OleDbCommand0.Connection = OleDbConnection
+            OleDbCommand.Connection = OleDbConnection
 
             ' SingleResult asks the provider for just one result set.
-            OleDbDataReader = OleDbCommand0.ExecuteReader(System.Data.CommandBehavior.SingleResult)
+            OleDbDataReader = OleDbCommand.ExecuteReader(System.Data.CommandBehavior.SingleResult)
 
-            Dim i As Integer = VNbr
             ' If no row matches, Read returns False and GetString throws. The catch then shows the
             ' message, strVerse and strVersePY keep their previous values, and the connection is
             ' closed all the same.
@@ -290,26 +285,22 @@ Public Class DBTier
 
         Dim strSelect As String
         Dim strVerseID As String
-        Dim OleDbCommand As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
         Dim OleDbConnection As System.Data.OleDb.OleDbConnection
-        Dim OleDbCommand0 As System.Data.OleDb.OleDbCommand
+        Dim OleDbCommand As System.Data.OleDb.OleDbCommand
         Dim OleDbDataReader As System.Data.OleDb.OleDbDataReader
-        Dim OleDbParameter As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter()
-        Dim OleDbParameter2 As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter()
-        Dim OleDbParameter3 As System.Data.OleDb.OleDbParameter = New System.Data.OleDb.OleDbParameter()
 
         strVerseID = VerseID
         strSelect = "SELECT VerseID, Verse, VersePY FROM CUVPY WHERE VerseID=?"
-        OleDbCommand0 = New System.Data.OleDb.OleDbCommand(strSelect)
-        OleDbCommand0.Parameters.AddWithValue("VerseID", strVerseID)
+        OleDbCommand = New System.Data.OleDb.OleDbCommand(strSelect)
+        OleDbCommand.Parameters.AddWithValue("VerseID", strVerseID)
 
         OleDbConnection = New System.Data.OleDb.OleDbConnection(DBTier.connectionString)
 
         Try
             OleDbConnection.Open()
-            OleDbCommand0.Connection = OleDbConnection
+            OleDbCommand.Connection = OleDbConnection
 
-            OleDbDataReader = OleDbCommand0.ExecuteReader(System.Data.CommandBehavior.SingleResult)
+            OleDbDataReader = OleDbCommand.ExecuteReader(System.Data.CommandBehavior.SingleResult)
 
             OleDbDataReader.Read()
             strVerse = OleDbDataReader.GetString(1)

@@ -138,9 +138,6 @@ Public Class foundList
         sVerseSeekA(3) = "o"
         sVerseSeekA(4) = "u"
 
-        VerseSeekPY = VerseSeekPY
-        VerseSeek = VerseSeek
-
         Dim sVersePY5 As String = ""
 
         Dim i As Integer
